@@ -228,7 +228,7 @@ Public Class formLightIntegration
     Private Function WaveCurve() As Image
         Const Solarmax As Integer = 70
 
-        bgimage = New Bitmap(g_MyWindow.Width, g_MyWindow.Height)
+        bgimage = New Bitmap(CInt(g_MyWindow.Width), CInt(g_MyWindow.Height))
         bggraphic = Graphics.FromImage(bgimage)
         ' select the maximum intensity value according to the current detector 
 

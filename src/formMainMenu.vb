@@ -131,4 +131,14 @@ Partial Public Class formMainMenu
     Private mbln_isValidIntensity As Boolean = True
 
 #End Region
+
+    ''' <summary>
+    ''' Shows on both tabs the brand panels of gstr_modelName and hides the others.
+    ''' </summary>
+    Public Sub ModelNumber_Selection()
+        For Each myPanel As Panel In New Panel() {PanelGaltadex, PanelGaltadex2, PanelJalvaTor1, PanelJalvaTor2, PanelBelbedor1, PanelBelbedor2, _
+                                                  PanelLanmelio1, PanelLanmelio2, PanelSMA1, PanelSMA2, PanelBD1, PanelBD2}
+            myPanel.Visible = (myPanel.Name.Substring(5).TrimEnd("1"c, "2"c) = gstr_modelName)
+        Next
+    End Sub
 End Class

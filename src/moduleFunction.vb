@@ -2357,6 +2357,59 @@ ErrorHandler:
     End Function
 
     ''' <summary>
+    ''' Draws the wavelength cursor (gf_Navigation): a vertical line at the wavelength and, where a
+    ''' curve is shown, a horizontal line and the coordinate label at its value there. The margins
+    ''' are MouseOnIndication's. Returns the wavelength it drew at.
+    ''' </summary>
+    Private Function Navigation(ByVal g As Graphics, ByVal wave As Integer, ByVal maxAbsorbance As Single, ByVal strFormName As String, ByVal baseLineWave As Integer) As Integer
+        If ("Diagnostics" = strFormName) Then
+            msng_marginLeft = 0.04
+            msng_marginBottom = 0.07
+            msng_frameEdge = 10
+        Else
+            msng_marginLeft = 0.06
+            msng_marginRight = 0.02
+            msng_marginTop = 0.01
+            msng_marginBottom = 0.05
+            msng_frameEdge = 30
+        End If
+        If (0 = maxAbsorbance) Then
+            maxAbsorbance = 1.0F
+        End If
+
+        msng_drawingWidth = g_MyWindow.Width - 2.0F * msng_frameEdge
+        msng_drawingHeight = g_MyWindow.Height - 2.0F * msng_frameEdge
+        msng_converterX = msng_drawingWidth * (1.0F - msng_marginLeft - msng_marginRight) / (g_MyWindow.MaxWave - g_MyWindow.MinWave)
+        msng_converterY = msng_drawingHeight * (msng_marginTop - (1.0F - msng_marginBottom)) / maxAbsorbance
+
+        ' The Paint handlers leave their label's rotation on the Graphics.
+        g.ResetTransform()
+        Dim sngLeft As Single = msng_frameEdge + msng_drawingWidth * msng_marginLeft
+        Dim sngX As Single = sngLeft + (wave - g_MyWindow.MinWave) * msng_converterX
+        Dim sngBottom As Single = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom)
+        Dim myPen As New Pen(Color.Red, 1)
+        g.DrawLine(myPen, sngX, msng_frameEdge, sngX, sngBottom)
+
+        If gdbl_myCurveArray IsNot Nothing Then
+            Dim dblValue As Double = gdbl_myCurveArray(gf_WavelengthToPixel(wave))
+            If baseLineWave > 0 Then
+                dblValue -= gdbl_myCurveArray(gf_WavelengthToPixel(baseLineWave))
+            End If
+            Dim sngY As Single = sngBottom + CSng(dblValue) * msng_converterY
+
+            g_Horizontal_PointF_Begin = New PointF(sngLeft, sngY)
+            g_Horizontal_PointF_End = New PointF(sngX, sngY)
+            g.DrawLine(myPen, g_Horizontal_PointF_Begin, g_Horizontal_PointF_End)
+
+            gstr_DrawString = wave.ToString & " nm, " & String.Format("{0:F3}", dblValue)
+            g_Label_Point = New Point(CInt(sngX) + 4, CInt(sngY) - 16)
+            g.DrawString(gstr_DrawString, New Font("Gulim", 8, FontStyle.Regular), Brushes.Black, g_Label_Point)
+        End If
+
+        Return wave
+    End Function
+
+    ''' <summary>
     ''' This also rewrites the module margins and frame edge. Later draw calls that do not set them
     ''' themselves reuse these values.
     ''' </summary>

@@ -356,4 +356,16 @@ Module moduleVariable
     Public g_isFormLoading As Boolean = True 'When the program starts, the first form (Q5000MAIN) is loading.
     Public g_isBlankData As Boolean = True
 
+    Public Enum OperatingMode
+        PRODUCTION = 0
+        FACTORY = 1
+    End Enum
+
+    ''' <summary>
+    ''' GPIO_MoveTo's path codes.
+    ''' </summary>
+    Public Enum position
+        _x02mm = 2
+    End Enum
+
 End Module
