@@ -45,10 +45,12 @@ Public Class formDyeEditor
             formDyeList.gridDyeList.Rows(intRowIndex).Cells(0).Value = textboxNumber.Text
             ' The name cell keeps this entry's asterisk prefix in front of the name.
             formDyeList.gridDyeList.Rows(intRowIndex).Cells(1).Value = g_strDye(intRowIndex).asterisk + textboxDyeName.Text
-            formDyeList.gridDyeList.Rows(intRowIndex).Cells(2).Value = String.Format("{0:E2}", textboxDyeExtinctionCoefficient.Text)
+            ' The stored numbers are formatted, as the list shows them on loading; text would pass
+            ' through a number format unchanged.
+            formDyeList.gridDyeList.Rows(intRowIndex).Cells(2).Value = String.Format("{0:E2}", g_strDye(intRowIndex).extinction)
             formDyeList.gridDyeList.Rows(intRowIndex).Cells(3).Value = textboxDyeWaveLength.Text
-            formDyeList.gridDyeList.Rows(intRowIndex).Cells(4).Value = String.Format("{0:n2}", textboxDye260.Text)
-            formDyeList.gridDyeList.Rows(intRowIndex).Cells(5).Value = String.Format("{0:n2}", textboxDye280.Text)
+            formDyeList.gridDyeList.Rows(intRowIndex).Cells(4).Value = String.Format("{0:n2}", g_strDye(intRowIndex).correction260)
+            formDyeList.gridDyeList.Rows(intRowIndex).Cells(5).Value = String.Format("{0:n2}", g_strDye(intRowIndex).correction280)
 
             gbln_DyeChanged = True
             formDyeList.Enabled = True

@@ -135,25 +135,11 @@ Public Class formDyeList
 
         gridDyeList.Rows.Remove(gridDyeList.Rows(gridRow))
 
-        Dim rowNum As Integer = 0
-        ' The whole array is cleared, so entries past the last remaining row have empty names and
-        ' the load loop stops there.
-        Array.Clear(g_strDye, 0, g_strDye.Length)
-        For rowNum = 0 To gridDyeList.Rows.Count - 1
-            strDyeName = gridDyeList.Rows(rowNum).Cells(1).Value
-            If strDyeName.Chars(0) = "*" Then
-                g_strDye(rowNum).asterisk = "*"
-                g_strDye(rowNum).name = strDyeName.Substring(1, Len(strDyeName) - 1)
-            Else
-                g_strDye(rowNum).name = strDyeName
-            End If
-            ' Values are read back from the formatted cell text, so an extinction of 123456 comes
-            ' back as 1.23E+005 and corrections keep two decimals.
-            g_strDye(rowNum).extinction = gridDyeList.Rows(rowNum).Cells(2).Value
-            g_strDye(rowNum).wave = gridDyeList.Rows(rowNum).Cells(3).Value
-            g_strDye(rowNum).correction260 = gridDyeList.Rows(rowNum).Cells(4).Value
-            g_strDye(rowNum).correction280 = gridDyeList.Rows(rowNum).Cells(5).Value
-        Next
+        ' The dyes after the removed one move up a slot with their stored values, so a grid row
+        ' still equals its g_strDye index and the freed last slot has the empty name that ends the
+        ' load loop.
+        Array.Copy(g_strDye, gridRow + 1, g_strDye, gridRow, g_strDye.Length - gridRow - 1)
+        g_strDye(g_strDye.Length - 1) = Nothing
         gbln_DyeChanged = True
     End Sub
 

@@ -1110,7 +1110,7 @@ Public Class formProteinAssay
 
     Private Sub btnStandard_Loadting_Click(ByVal sender As System.Object, _
                                            ByVal e As System.EventArgs) Handles btnStandard_Loadting.Click
-        If 0 < mint_totalPoints Then
+        If 0 < gint_regressionPoints Then
             If System.Windows.Forms.MessageBox.Show("All Data will be distroyed. " + _
                                                     "Continue?", "Loading Standard Curve", _
                                                 System.Windows.Forms.MessageBoxButtons.YesNo, _
@@ -1156,8 +1156,11 @@ Public Class formProteinAssay
                 Exit Sub
             End If
 
-            Array.Clear(gdbl_regression_Concentration, 0, gdbl_regression_Concentration.Length - 1)
-            Array.Clear(gdbl_regression_OpticalDensity, 0, gdbl_regression_OpticalDensity.Length - 1)
+            ' Readings and ignore flags of the old standards go too, so every row of the loaded
+            ' curve takes part in its fit.
+            Array.Clear(gdbl_regression_Concentration, 0, gdbl_regression_Concentration.Length)
+            Array.Clear(gdbl_regression_OpticalDensity, 0, gdbl_regression_OpticalDensity.Length)
+            Array.Clear(gint_regression_availableOD, 0, gint_regression_availableOD.Length)
             For icount = 0 To 7
                 gdbl_regression_Concentration(icount) = m_StandardCurve.concentration(icount)
                 ' The saved average goes into both the average slot and reading slot 1. Recounts
