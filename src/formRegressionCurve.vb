@@ -511,11 +511,12 @@ Public Class formRegressionCurve
         Dim maxCounts As Integer = 1
         Dim g(7, 5) As Double
 
-        ' Rows with a nonzero average are packed into g from row 0. Only readings that are not
+        ' Rows in the fit (nonzero average, row not ignored) are packed into g from row 0, u of
+        ' them, in the order of the concentrations written below. Only readings that are not
         ' ignored are kept, packed from slot 1. maxCounts is the most readings kept in any row,
         ' and at least 1.
         For i = 0 To 7
-            If gdbl_regression_OpticalDensity(i, 0) <> 0 Then
+            If gdbl_regression_OpticalDensity(i, 0) * (1 - gint_regression_availableOD(i, 0)) <> 0 Then
                 g(u, 0) = gdbl_regression_OpticalDensity(i, 0)
                 k = 1
                 For j = 1 To 5
@@ -555,7 +556,7 @@ Public Class formRegressionCurve
             Next
             objWriter.WriteLine(strLine)
             strLine = "Ave Absorbance"
-            For i = 0 To gint_regressionPoints - 1
+            For i = 0 To u - 1
                 strLine = strLine & vbTab & vbTab & String.Format("{0:F4}", g(i, 0))
             Next
             strLine = strLine & vbCr & vbCr & vbLf
@@ -563,7 +564,7 @@ Public Class formRegressionCurve
             For j = 1 To maxCounts
                 strLine = j.ToString & vbTab
 
-                For i = 0 To gint_regressionPoints - 1
+                For i = 0 To u - 1
                     If g(i, j) = 0 Then
                         strLine = strLine & vbTab
                     Else
@@ -600,12 +601,12 @@ Public Class formRegressionCurve
                 End If
             Next
             pExcel.Cells(5, 1) = "Ave Absorbance"
-            For i = 0 To gint_regressionPoints - 1
+            For i = 0 To u - 1
                 pExcel.Cells(5, i + 2) = g(i, 0)
             Next
             For j = 1 To maxCounts
                 pExcel.Cells(5 + j, 1) = j
-                For i = 0 To gint_regressionPoints - 1
+                For i = 0 To u - 1
                     If g(i, j) <> 0 Then
                         pExcel.Cells(5 + j, i + 2) = g(i, j)
                     End If
