@@ -135,10 +135,10 @@ Module moduleVariable
     Public g_listFileName As New List(Of String)
 
     ''' <summary>
-    ''' Fixed absolute folders on drive C.
+    ''' The application settings DataFolder and SourceFolder, C:\Spdat\Data and C:\Spdat\Source by default.
     ''' </summary>
-    Public gstr_archiveFolder_Data As String = "C:\Spdat\Data"
-    Public gstr_archiveFolder_Source As String = "C:\Spdat\Source"
+    Public gstr_archiveFolder_Data As String = My.Settings.DataFolder
+    Public gstr_archiveFolder_Source As String = My.Settings.SourceFolder
     Public gstr_fileNameScreenCapture As String = "img"
     Public gstr_fileNameReport As String = "report"
 

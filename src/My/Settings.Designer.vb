@@ -42,6 +42,39 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\Spdat\Data")> _
+        Public ReadOnly Property DataFolder() As String
+            Get
+                Return CType(Me("DataFolder"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\Spdat\Source")> _
+        Public ReadOnly Property SourceFolder() As String
+            Get
+                Return CType(Me("SourceFolder"), String)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The CCE password; empty until the first start sets it to gn_passwordService.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property CCEPassword() As String
+            Get
+                Return CType(Me("CCEPassword"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("CCEPassword") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
