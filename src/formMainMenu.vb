@@ -440,12 +440,7 @@ Partial Public Class formMainMenu
     End Sub
 
     Private Sub buttonUpdateCCE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonUpdateCCE.Click
-        Dim strPassword As String = Ask_Password("CCE Password")
-        If strPassword Is Nothing Then
-            Exit Sub
-        End If
-        If strPassword <> g_password.CCEPassword Then
-            MessageBox.Show("The password is incorrect.", gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If Not Check_CCEPassword("CCE Password") Then
             Exit Sub
         End If
         gbln_updateCCE = True
@@ -454,15 +449,10 @@ Partial Public Class formMainMenu
     End Sub
 
     Private Sub buttonChangePassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonChangePassword.Click
-        Dim strPassword As String = Ask_Password("Current Password")
-        If strPassword Is Nothing Then
+        If Not Check_CCEPassword("Current Password") Then
             Exit Sub
         End If
-        If strPassword <> g_password.CCEPassword Then
-            MessageBox.Show("The password is incorrect.", gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        strPassword = Ask_Password("New Password")
+        Dim strPassword As String = Ask_Password("New Password")
         If String.IsNullOrEmpty(strPassword) Then
             Exit Sub
         End If
@@ -470,6 +460,19 @@ Partial Public Class formMainMenu
         My.Settings.CCEPassword = strPassword
         MessageBox.Show("The password has been changed.", gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
+
+    'True when dlgPassword is given the CCE password; a wrong one is refused with a message.
+    Private Function Check_CCEPassword(ByVal strTitle As String) As Boolean
+        Dim strPassword As String = Ask_Password(strTitle)
+        If strPassword Is Nothing Then
+            Return False
+        End If
+        If strPassword <> g_password.CCEPassword Then
+            MessageBox.Show("The password is incorrect.", gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return False
+        End If
+        Return True
+    End Function
 
     'The text typed into dlgPassword, or Nothing when it is cancelled.
     Private Function Ask_Password(ByVal strTitle As String) As String
