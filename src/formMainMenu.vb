@@ -173,6 +173,8 @@ Partial Public Class formMainMenu
         End If
 
         bgwDataScan.WorkerReportsProgress = True
+        bgwDataScan.WorkerSupportsCancellation = True
+        bgwGPIO.WorkerSupportsCancellation = True
         tmrLoading.Interval = 100
         tmrProgressBar.Interval = 100
         tmrInitialization.Interval = 200
@@ -506,10 +508,6 @@ Partial Public Class formMainMenu
         bgwDataScan.CancelAsync()
         bgwGPIO.CancelAsync()
         wrapper.closeAllSpectrometers()
-    End Sub
-
-    Private Sub formMainMenu_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        End
     End Sub
 
     'Shift+E toggles engineer mode.
