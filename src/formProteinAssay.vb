@@ -286,7 +286,9 @@ Public Class formProteinAssay
         ' The True flag keeps the image on the clipboard after the application exits.
         Clipboard.SetDataObject(myBitmap, True)
 
-        strFilename = gstr_archiveFolder_Data + "\" + strFilename
+        ' Joined with the system's own separator: the picture is written outside the file calls
+        ' that take a backslash on every system.
+        strFilename = IO.Path.Combine(gstr_archiveFolder_Data, strFilename)
         myBitmap.Save(strFilename, Imaging.ImageFormat.Png)
 
         ' Paint opens the saved file from disk, so disposing the bitmap afterwards does not affect

@@ -490,7 +490,9 @@ Public Class formRegressionCurve
         Clipboard.SetDataObject(bmp1, True)
 
 
-        myFileName = gstr_archiveFolder_Data & "\" & myFileName
+        ' Joined with the system's own separator: the picture is written outside the file calls
+        ' that take a backslash on every system.
+        myFileName = IO.Path.Combine(gstr_archiveFolder_Data, myFileName)
         bmp1.Save(myFileName, Drawing.Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("mspaint.exe", myFileName)
         bmp1.Dispose()
