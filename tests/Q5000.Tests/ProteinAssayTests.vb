@@ -54,6 +54,8 @@ Public Class ProteinAssayTests
                                                      curve.buttonExit.PerformClick()
                                                  End Sub)
         assay.buttonViewDetial.PerformClick()
+        'The program keeps the closed window, with its row ticks, for the next view.
+        Q5000.My.MyProject.Forms.formRegressionCurve.Dispose()
     End Sub
 
     'Types the file name into the file dialog and confirms it, then answers the message box that
@@ -170,6 +172,172 @@ Public Class ProteinAssayTests
 
         Assert.Equal(0, gint_regressionPoints)
         Assert.False(assay.radiobuttonSample.Enabled)
+        assay.Dispose()
+    End Sub
+    'Two samples measured on the standards' curve.
+    Private Shared Function TwoSamples() As formProteinAssay
+        Dim assay As formProteinAssay = Bca()
+        assay.radiobuttonSample.PerformClick()
+        assay.radiobuttonSample.Checked = True
+        For Each absorbance As Double In {0.4, 0.8}
+            PutDrop(absorbance)
+            assay.buttonMeasure.PerformClick()
+        Next
+        Return assay
+    End Function
+
+    <Fact>
+    Public Sub SamplesGoToExcelOrTheTextReport()
+        Dim assay As formProteinAssay = TwoSamples()
+        Dim oldest As String = String.Join(vbTab, (From c In assay.gridStandards.Rows(1).Cells.Cast(Of DataGridViewCell)() Select CStr(c.Value)))
+
+        Dim sheet As String = Printed(Sub() assay.buttonReport.PerformClick())
+        Assert.StartsWith("Name" & vbTab & "Concentration" & vbTab, sheet)
+        Assert.Contains(vbLf & oldest & vbLf, sheet.Replace(vbCr, ""))
+
+        Dim folder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = gstr_archiveFolder_Data
+        gbln_noExcel = True
+        Try
+            assay.buttonReport.PerformClick()
+        Finally
+            gbln_noExcel = False
+            Environment.CurrentDirectory = folder
+        End Try
+        Dim report() As String = File.ReadAllLines(Directory.GetFiles(gstr_archiveFolder_Data, "report_*.txt").Single())
+        Assert.Equal(3, report.Length)
+        Assert.Equal(oldest.Replace(vbTab, ",") & ",", report(1))
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheSampleTableAfterAsking()
+        Dim assay As formProteinAssay = TwoSamples()
+        assay.buttonReport.PerformClick()
+
+        AnswerBox(DialogResult.No)
+        assay.buttonClearData.PerformClick()
+        Assert.Equal("My Sample -2", assay.gridStandards.Rows(0).Cells(0).Value)
+        AnswerBox(DialogResult.Yes)
+        assay.buttonClearData.PerformClick()
+        Assert.Null(assay.gridStandards.Rows(1).Cells(0).Value)
+        Assert.Equal(8, assay.gridStandards.Rows.Count)
+        Assert.False(assay.buttonReport.Enabled)
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DelSelectedDropsAStandardAndResetAllClearsThem()
+        Dim assay As formProteinAssay = Bca()
+        assay.gridStandards.CurrentCell = assay.gridStandards.Rows(3).Cells(0)
+        assay.buttonDeleteSelected.PerformClick()
+        Assert.Equal(3, gint_regressionPoints)
+        Assert.Equal("0", assay.gridStandards.Rows(3).Cells(3).Value.ToString())
+        Assert.Equal("1.0000", assay.lblRsquared.Text)
+
+        assay.buttonResetAll.PerformClick()
+        Assert.Equal(0, gint_regressionPoints)
+        Assert.Equal(0.0, gdbl_regression_OpticalDensity(1, 0))
+        Assert.Equal("0", assay.gridStandards.Rows(1).Cells(1).Value.ToString())
+        Assert.False(assay.radiobuttonSample.Enabled)
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SaveGraphWritesThePictureToTheDataFolder()
+        Dim assay As formProteinAssay = OpenAssay(Function(menu) menu.buttonProteinLowry)
+        assay.buttonSaveGraphic.PerformClick()
+        Assert.Single(Directory.GetFiles(gstr_archiveFolder_Data, "imgProteinLowryAssay_*.png"))
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TheScaleStepsByTenthsBelowOne()
+        Dim assay As formProteinAssay = OpenAssay(Function(menu) menu.buttonProteinBCA)
+        assay.nmcMaxAbsorbance.Value = 1
+        assay.nmcMaxAbsorbance.DownButton()
+        Assert.Equal(0.9D, assay.nmcMaxAbsorbance.Value)
+        assay.nmcMaxAbsorbance.UpButton()
+        Assert.Equal(1D, assay.nmcMaxAbsorbance.Value)
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksAndTheMenuComesBack()
+        Dim assay As formProteinAssay = OpenAssay(Function(menu) menu.buttonProteinBradford)
+        AnswerBox(DialogResult.No)
+        assay.buttonExit.PerformClick()
+        Assert.True(assay.Visible)
+
+        AnswerBox(DialogResult.Yes)
+        assay.buttonExit.PerformClick()
+        Assert.True(assay.IsDisposed)
+        Assert.True(Instrument.Start().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub CurveWindowRecomputesTheAverageWhenAReadingIsIgnoredOrRestored()
+        Dim assay As formProteinAssay = Bca()
+        Dim first As String = assay.textboxAbsorbance.Text
+        PutDrop(1.1)
+        assay.buttonMeasure.PerformClick()
+        Dim average As String = assay.gridStandards.Rows(3).Cells(3).Value
+
+        ViewCurve(assay, Sub(curve)
+                             Assert.Equal(first, curve.gridAbsorbance.Rows(3).Cells(4).Value)
+                             Assert.Equal(average, curve.gridAbsorbance.Rows(3).Cells(3).Value)
+                             Assert.Equal("4", curve.txtPoints.Text)
+                             ClickCell(curve.gridAbsorbance, 3, 5)
+                             curve.btnIgnoreSelected.PerformClick()
+                             Assert.Equal(first, curve.gridAbsorbance.Rows(3).Cells(3).Value)
+                             Assert.Equal("Restore", curve.btnIgnoreSelected.Text)
+                             curve.btnIgnoreSelected.PerformClick()
+                             Assert.Equal(average, curve.gridAbsorbance.Rows(3).Cells(3).Value)
+                             curve.btnIgnoreSelected.PerformClick()
+                         End Sub)
+
+        Assert.True(assay.Visible)
+        Assert.Equal(first, assay.gridStandards.Rows(3).Cells(3).Value)
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AnIgnoredStandardIsLeftOutOfTheFitAndTheExport()
+        Dim assay As formProteinAssay = Bca()
+        Dim sheet As String = Nothing
+        ViewCurve(assay, Sub(curve)
+                             ClickCell(curve.gridAbsorbance, 1, 0)
+                             curve.btnIgnoreSelected.PerformClick()
+                             sheet = Printed(Sub() curve.btnExportData.PerformClick()).Replace(vbCr, "")
+                         End Sub)
+
+        Dim averages() As Double = (From i In {0, 2, 3} Select gdbl_regression_OpticalDensity(i, 0)).ToArray()
+        Assert.Contains("Concentration" & vbTab & "0" & vbTab & "50" & vbTab & "100" & vbLf, sheet)
+        Assert.Contains("Ave Absorbance" & vbTab & String.Join(vbTab, averages) & vbLf, sheet)
+        Assert.Equal((averages(2) - averages(1)) / 50, gdbl_regressionSlope, 3)
+        assay.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteShiftsTheReadingsAndDropsAStandard()
+        Dim assay As formProteinAssay = Bca()
+        PutDrop(1.1)
+        assay.buttonMeasure.PerformClick()
+        Dim second As String = assay.textboxAbsorbance.Text
+
+        ViewCurve(assay, Sub(curve)
+                             ClickCell(curve.gridAbsorbance, 3, 4)
+                             curve.btnDeleteSelected.PerformClick()
+                             Assert.Equal(CDbl(second), CDbl(curve.gridAbsorbance.Rows(3).Cells(4).Value))
+                             Assert.Equal(second, curve.gridAbsorbance.Rows(3).Cells(3).Value)
+                             ClickCell(curve.gridAbsorbance, 2, 0)
+                             curve.btnDeleteSelected.PerformClick()
+                             Assert.Equal("3", curve.txtPoints.Text)
+                         End Sub)
+
+        Assert.Equal("1", assay.gridStandards.Rows(3).Cells(2).Value.ToString())
+        Assert.Equal("0", assay.gridStandards.Rows(2).Cells(2).Value.ToString())
+        Assert.Equal(3, gint_regressionPoints)
         assay.Dispose()
     End Sub
 End Class
