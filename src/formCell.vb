@@ -193,8 +193,8 @@ Public Class formCell
         dlgMessageBoard.Close()
         gbln_isScanFinished = True
 
-        ' The return move runs only when motor control is on and the motor is in high-speed mode.
-        If gbln_isMotorControl = True AndAlso gbln_isMotor_HighSpeed = False Then
+        ' The return move runs only when motor control is on and high speed is off.
+        If gbln_isMotorControl = False OrElse gbln_isMotor_HighSpeed = True Then
             Exit Sub
         End If
         If gbln_isMotorControl = True Then bgwMoveBack.RunWorkerAsync()
@@ -314,7 +314,6 @@ Public Class formCell
             Else
                 gdbl_myCurveArray(i) = gdbl_tempDataAbsorbance_02mm(i) * 5
             End If
-            g_curveInfo.data_1(i) = gdbl_myCurveArray(i)
             ' This tracks the peak inside MinWave..MaxWave as a rounded-up whole number. A peak of
             ' 2.4 gives CInt(2.4) + 1 = 3. Later pixels raise it only if they exceed the stored
             ' value, not the raw peak.
@@ -340,6 +339,8 @@ Public Class formCell
         textboxIDNumber.Text = int_idNumber + 1
 
         g_curveInfo.acquisitionDate = m_measureTime
+        ' Each curve keeps its own array, so older rows keep their curves.
+        g_curveInfo.data_1 = gdbl_myCurveArray
         g_curveInfo.sampleName = textboxSampleID.Text
         g_curveInfo.sampleID = textboxIDNumber.Text
         ' Update_Displaying looks up g_curveDictionary by mint_Records, so the entry for this
@@ -370,7 +371,7 @@ Public Class formCell
         dlgMessageBoard.Close()
         gbln_isScanFinished = True
 
-        If gbln_isMotorControl = True AndAlso gbln_isMotor_HighSpeed = False Then
+        If gbln_isMotorControl = False OrElse gbln_isMotor_HighSpeed = True Then
             Exit Sub
         End If
         If gbln_isMotorControl = True Then bgwMoveBack.RunWorkerAsync()

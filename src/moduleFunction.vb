@@ -2533,7 +2533,7 @@ ErrorHandler:
 
             ' Display a message box to generate an error report.
             Dim strErrorMessage As String = "Failed to open file '" & strFileName & "'"
-            strErrorMessage += vbCr + +vbCrLf
+            strErrorMessage += vbCr & vbCrLf
 
             strErrorMessage += ex.Message
             MessageBox.Show(strErrorMessage, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2566,10 +2566,9 @@ ErrorHandler:
         'Get the next free file number
         iFromFile = FreeFile()
 
-        ' The archive subfolder is taken from g_detectorConnected.serialNumber here, while
-        ' archiving uses g_curveInfo.serialNumber. A file is found only when the two match. In
+        ' The archive subfolder is g_curveInfo.serialNumber, as in gf_CurveData_Archive. In
         ' history view, fileName must be a full path.
-        strPathFile = gstr_archiveFolder_Data & "\" & g_detectorConnected.serialNumber & "\" & fileName
+        strPathFile = gstr_archiveFolder_Data & "\" & g_curveInfo.serialNumber & "\" & fileName
 
         'If the fine is opening from the History manager
         If gbln_viewHistory Then
