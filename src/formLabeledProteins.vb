@@ -754,13 +754,15 @@ Public Class formLabeledProteins
                 textboxConcentration.Text = gridRecord.Rows.Item(index).Cells(9).Value
                 ' Dye 2 is set to "None" first. Otherwise, loading Dye 1 with the dye that Dye 2
                 ' still shows would be rejected by the duplicate check in
-                ' comboboxDye1_SelectedIndexChanged.
+                ' comboboxDye1_SelectedIndexChanged. That writes "None" into the row, so the row's
+                ' Dye 2 is read before.
+                Dim str_RowDye2 As String = gridRecord.Rows.Item(index).Cells(14).Value
                 comboboxDye2.Text = "None"
                 comboboxDye1.Text = gridRecord.Rows.Item(index).Cells(10).Value
                 textboxWaveDye1.Text = gridRecord.Rows.Item(index).Cells(11).Value
                 textboxAbsorbanceDye1.Text = gridRecord.Rows.Item(index).Cells(12).Value
                 textboxConcentrationDye1.Text = gridRecord.Rows.Item(index).Cells(13).Value
-                comboboxDye2.Text = gridRecord.Rows.Item(index).Cells(14).Value
+                comboboxDye2.Text = str_RowDye2
                 textboxWaveDye2.Text = gridRecord.Rows.Item(index).Cells(15).Value
                 textboxAbsorbanceDye2.Text = gridRecord.Rows.Item(index).Cells(16).Value
                 textboxConcentrationDye2.Text = gridRecord.Rows.Item(index).Cells(17).Value

@@ -825,13 +825,15 @@ Public Class formMicroArray
                 textboxAbsorbance260vs280.Text = gridRecord.Rows(idxSelectedRow).Cells(8).Value
                 textboxConcentration.Text = gridRecord.Rows(idxSelectedRow).Cells(9).Value
                 ' Dye 2 is set to "None" first so the duplicate check in the dye 1 handler does
-                ' not reject the row's dye 1 because of dye 2's previous choice.
+                ' not reject the row's dye 1 because of dye 2's previous choice. That writes
+                ' "None" into the row, so the row's dye 2 is read before.
+                Dim nameRowDye2 As String = gridRecord.Rows(idxSelectedRow).Cells(14).Value
                 comboboxDye2.Text = "None"
                 comboboxDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(10).Value
                 textboxWaveDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(11).Value
                 textboxAbsorbanceDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(12).Value
                 textboxConcentrationDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(13).Value
-                comboboxDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(14).Value
+                comboboxDye2.Text = nameRowDye2
                 textboxWaveDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(15).Value
                 textboxAbsorbanceDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(16).Value
                 textboxConcentrationDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(17).Value
