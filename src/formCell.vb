@@ -478,7 +478,7 @@ ExcelExitPoint:
         ' With True, the image stays on the clipboard after the program exits.
         Clipboard.SetDataObject(bmpScreenCapture, True)
 
-        strFile = gstr_archiveFolder_Data & "\" & strFile
+        strFile = IO.Path.Combine(gstr_archiveFolder_Data, strFile)
         bmpScreenCapture.Save(strFile, System.Drawing.Imaging.ImageFormat.Png)
 
         'Attention: need to first open a graphic software

@@ -679,7 +679,7 @@ Public Class formDNA
         Windows.Forms.Clipboard.SetDataObject(bm, True)
 
         'save pic into data folder'
-        fileString = gstr_archiveFolder_Data & "\" & fileString
+        fileString = IO.Path.Combine(gstr_archiveFolder_Data, fileString)
         bm.Save(fileString, Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("mspaint.exe", fileString)
         bm.Dispose()

@@ -539,7 +539,7 @@ Public Class formLabeledProteins
 
         ' Passing True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmp_Snapshot, True)
-        str_formatFileName = gstr_archiveFolder_Data & "\" & str_formatFileName
+        str_formatFileName = IO.Path.Combine(gstr_archiveFolder_Data, str_formatFileName)
         bmp_Snapshot.Save(str_formatFileName, Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("mspaint.exe", str_formatFileName)
         bmp_Snapshot.Dispose()

@@ -606,7 +606,7 @@ Public Class formMicroArray
         ' True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmpCapture, True)
 
-        FileName = gstr_archiveFolder_Data & "\" & FileName
+        FileName = IO.Path.Combine(gstr_archiveFolder_Data, FileName)
         '''' to clipboard and save 
         bmpCapture.Save(FileName, System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("mspaint.exe", FileName)
