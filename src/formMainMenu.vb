@@ -370,28 +370,30 @@ Partial Public Class formMainMenu
 
     ''' <summary>
     ''' Hides the menu and shows a measurement form; the form shows the menu again when it closes.
+    ''' The form is made only after g_isFormLoading is set, as its designer values raise its
+    ''' handlers.
     ''' </summary>
-    Private Sub Show_Measurement(ByVal myForm As Form)
+    Private Sub Show_Measurement(ByVal myForm As Func(Of Form))
         g_isFormLoading = True
         gbln_viewHistory = False
         Me.Hide()
-        myForm.Show()
+        myForm().Show()
     End Sub
 
     Private Sub buttonDNA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonDNA.Click
-        Show_Measurement(formDNA)
+        Show_Measurement(Function() formDNA)
     End Sub
 
     Private Sub buttonMicroArray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonMicroArray.Click
-        Show_Measurement(formMicroArray)
+        Show_Measurement(Function() formMicroArray)
     End Sub
 
     Private Sub buttonLabeledProteins_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonLabeledProteins.Click
-        Show_Measurement(formLabeledProteins)
+        Show_Measurement(Function() formLabeledProteins)
     End Sub
 
     Private Sub buttonCell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCell.Click
-        Show_Measurement(formCell)
+        Show_Measurement(Function() formCell)
     End Sub
 
     Private Sub buttonProtein_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonProteinBCA.Click, buttonProteinBradford.Click, buttonProteinLowry.Click
@@ -405,7 +407,7 @@ Partial Public Class formMainMenu
             gint_ProteinType = LOWRY
             formProteinAssay.Text = "Protein Lowry Assay"
         End If
-        Show_Measurement(formProteinAssay)
+        Show_Measurement(Function() formProteinAssay)
     End Sub
 
     Private Sub buttonCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCheck.Click
