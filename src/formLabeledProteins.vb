@@ -95,7 +95,7 @@ Public Class formLabeledProteins
             .Columns.Add("abc7", "260A(10mm)")
             .Columns.Add("abc8", "280A(10mm)")
             .Columns.Add("abc9", "260/280")
-            .Columns.Add("abc10", "ng/uL")
+            .Columns.Add("abc10", "mg/ml")
             .Columns.Add("abc11", "Dye 1")
             .Columns.Add("abc12", "WL(nm)")
             .Columns.Add("abc13", "Abs(10mm)")
