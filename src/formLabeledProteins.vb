@@ -922,8 +922,8 @@ Public Class formLabeledProteins
             textboxConcentrationDye1.Text = String.Format("{0:F3}", concentration_1)
         End If
 
-        ' Dye 2 may have no selection, keeping its designer text (see Load).
-        If Not (comboboxDye2.Text = "None" Or comboboxDye2.SelectedIndex = -1) Then
+        ' Dye 2 may show its designer text, no dye of the list (see Load).
+        If Not (comboboxDye2.Text = "None" Or comboboxDye1.Items.IndexOf(comboboxDye2.Text) = -1) Then
             pIndex = comboboxDye1.Items.IndexOf(comboboxDye2.Text)
             wavelength = g_strDye(pIndex).wave
             waveIndex = gf_WavelengthToPixel(wavelength)

@@ -1034,8 +1034,8 @@ Public Class formMicroArray
         End If
 
         ''''    calculate dye2 absorbance and concentration and write into textbox
-        ' Dye 2 may have no selection, keeping its designer text (see Load).
-        If (comboboxDye2.Text <> "None") And (comboboxDye2.SelectedIndex <> -1) Then
+        ' Dye 2 may show its designer text, no dye of the list (see Load).
+        If (comboboxDye2.Text <> "None") And (comboboxDye1.Items.IndexOf(comboboxDye2.Text) <> -1) Then
             ' Both combo boxes are filled with the same list in Load, so dye 1's list gives the
             ' same index as dye 2's.
             i = comboboxDye1.Items.IndexOf(comboboxDye2.Text)
