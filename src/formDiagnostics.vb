@@ -1049,6 +1049,7 @@ Public Class formDiagnostics
                         ' leaving engineer mode.
                         gridSummary.Rows.Remove(gridSummary.Rows(0))
                     End If
+                    Engineer_FunctionStatus()
 
                 Else
 
@@ -1209,6 +1210,8 @@ Public Class formDiagnostics
 
                 End If
 
+                Call Engineer_FunctionStatus()
+
                 OpenToolStripMenuItem.Visible = gbln_isEngineerMode
                 OpenToolStripMenuItem.Enabled = gbln_isEngineerMode
 
@@ -1290,7 +1293,7 @@ Public Class formDiagnostics
 
     End Sub
 
-    Private Sub FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, ConfigToolStripMenuItem.Click, ExitToolStripMenuItem.Click
+    Private Sub FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, ConfigToolStripMenuItem.Click, OptionsToolStripMenuItem.Click, ExitToolStripMenuItem.Click
 
         ' Dispatch depends on the menu text, so renaming an item in the designer stops its action.
         Select Case CType(sender, ToolStripMenuItem).Text
@@ -1309,6 +1312,18 @@ Public Class formDiagnostics
             Case "Config"
                 dlgConfiguration.ShowDialog()
 
+            Case "Options"
+                ' dlgDiagnosticOption enables this form again when it closes. Its new type, CCE and
+                ' targets start a new group of records, as a change of measure type does.
+                Me.Enabled = False
+                If dlgDiagnosticOption.ShowDialog() = DialogResult.OK Then
+                    msng_Target10mm = gsng_newTarget10mm
+                    msng_Target02mm = gsng_newTarget02mm
+                    Call Form_Cleaning()
+                    cboMeasureType.Text = gstr_diagnosticType
+                    Call cboMeasureType_SelectedIndexChanged(sender, e)
+                End If
+
             Case "Exit"
                 Call buttonExit_Click(sender, e)
 
@@ -1326,6 +1341,7 @@ Public Class formDiagnostics
         Me.OpenToolStripMenuItem.Enabled = gbln_isEngineerMode
         Me.ConfigToolStripMenuItem.Visible = gbln_isEngineerMode
         Me.ConfigToolStripMenuItem.Enabled = gbln_isEngineerMode
+        Me.OptionsToolStripMenuItem.Visible = gbln_isEngineerMode
         Me.cboMeasureType.Visible = gbln_isEngineerMode
         Me.grpBoxcarWidth.Visible = gbln_isEngineerMode
         Me.nmcBoxcarWidth.Value = gint_boxcarWidth
@@ -1393,6 +1409,9 @@ Public Class formDiagnostics
             .measurementStdDeviation10mm = Me.msng_standardDeviation10mm
             .measurementStdDeviation02mm = Me.msng_standardDeviation02mm
         End With
+        ' formDiagnosticReport plots the records' 350 nm values from these arrays.
+        Array.Copy(mdbl_350absorbance10mm, gdbl_Report10mm, gdbl_Report10mm.Length)
+        Array.Copy(mdbl_350absorbance02mm, gdbl_Report02mm, gdbl_Report02mm.Length)
 
         'Write data to a Database.
         If gbln_isEngineerMode Then

@@ -2085,9 +2085,9 @@ ErrorHandler:
                 Case "Date"
                     g_myReportData.testingDate = oSheet.Range(strRange2, strRange2).Value
 
-                ' The label text must match the cell exactly, including the trailing space in
-                ' "Measurement Type " and the spelling "Light Instensity".
-                Case "Measurement Type "
+                ' The label text must match the cell exactly, as Report_Archiving writes it,
+                ' including the spelling "Light Instensity".
+                Case "Measurement Type"
                     strKey = oSheet.Range(strRange2, strRange2).Value
 
                 Case "SerialNumber"
