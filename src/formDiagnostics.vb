@@ -1408,6 +1408,9 @@ Public Class formDiagnostics
             .averageAbsorbance02mm = Me.msng_Total02mm / mint_Records
             .measurementStdDeviation10mm = Me.msng_standardDeviation10mm
             .measurementStdDeviation02mm = Me.msng_standardDeviation02mm
+            ' The report's pass or fail compares against the spec, as Report_LoadFromExcel sets it.
+            .acceptableStdDeviation10mm = g_MySystemInfo.SpecValue.AcceptableStdDev10mm
+            .acceptableStdDeviation02mm = g_MySystemInfo.SpecValue.AcceptableStdDev02mm
         End With
         ' formDiagnosticReport plots the records' 350 nm values from these arrays.
         Array.Copy(mdbl_350absorbance10mm, gdbl_Report10mm, gdbl_Report10mm.Length)
