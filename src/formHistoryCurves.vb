@@ -50,13 +50,6 @@ Public Class formHistoryCurves
             .MultiSelect = False
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
         End With
-        ' Setting this value raises dtpBegin_ValueChanged, which runs List_Curves before the
-        ' system list is filled.
-        dtpBegin.Value = "1/1/2011"
-        dtpBegin.MaxDate = dtpEnd.Value
-        dtpEnd.MinDate = dtpBegin.Value
-
-
         Dim strFolder As String = gstr_archiveFolder_Data & "\"
         Dim str As String
         For Each d As String In My.Computer.FileSystem.GetDirectories(strFolder)
@@ -75,6 +68,11 @@ Public Class formHistoryCurves
         ' listing runs with both the folder and the extension set.
         If cboUSB_List.Items.Count > 0 Then cboUSB_List.SelectedIndex = 0
         cboApplications.SelectedIndex = 0
+        ' Setting this value raises dtpBegin_ValueChanged, which lists the curves again from this
+        ' date on.
+        dtpBegin.Value = "1/1/2011"
+        dtpBegin.MaxDate = dtpEnd.Value
+        dtpEnd.MinDate = dtpBegin.Value
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
@@ -293,10 +291,9 @@ Public Class formHistoryCurves
                 'read all of the file, check if the date of the file is within the range of date time from
                 'and we have to check if the file is a real file not a html code file
                 sTestDate = Path.GetFileName(sFile)
-                ' Only files whose name has "5" as its 15th character are listed. Every file with
-                ' this extension must have a name of at least 15 characters, the first 14 being
-                ' the timestamp yyyyMMddHHmmss.
-                If sTestDate.Substring(14, 1) = "5" Then
+                ' Only files whose name has "5" as its 15th character are listed, the first 14
+                ' being the timestamp yyyyMMddHHmmss. Mid gives "" for a shorter name.
+                If Mid(sTestDate, 15, 1) = "5" Then
                     'if the date time of the file name is within range
                     If Compare_Date(sTestDate) = True Then
                         'insert at the first line of the list control

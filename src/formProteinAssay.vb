@@ -131,6 +131,28 @@ Public Class formProteinAssay
         textboxConcentration.Text = gridStandards.Rows(0).Cells(1).Value
         textboxAbsorbance.Text = gridStandards.Rows(0).Cells(3).Value
         Call ProteinType_Selected(gint_ProteinType)
+
+        g_curveInfo.acquisitionModule = Me.Text
+        g_curveInfo.serialNumber = g_systemConfiguration.serialNumber
+        g_curveInfo.sampleType = m_ProteinName
+        g_curveInfo.wavelengthBegin = g_MyWindow.MinWave
+        g_curveInfo.wavelengthEnd = g_MyWindow.MaxWave
+        If gbln_viewHistory Then
+            ' History curves are shown as samples, each with the concentration it was archived with.
+            radiobuttonSample.Checked = True
+            radiobuttonSample_Click(sender, e)
+            buttonClearData.Enabled = False
+            For i As Integer = 0 To g_listFileName.Count - 1
+                If gf_CurveData_Retrieve(i + 1, g_listFileName(i)) Then
+                    g_numberOfPixels = g_curveInfo.dataSize
+                    gdbl_myCurveArray = g_curveInfo.data_1
+                    textboxSampleID.Text = g_curveInfo.sampleName
+                    textboxIDNumber.Text = g_curveInfo.sampleID
+                    Sample_Insert(g_curveInfo.sampleTypeValue)
+                End If
+            Next
+            Call Prepare_Spectrum_Curve()
+        End If
         g_isFormLoading = False
     End Sub
 
@@ -337,6 +359,8 @@ Public Class formProteinAssay
 
         If boolIsDeleted Then
             mint_Records = 0
+            g_curveDictionary.Clear()
+            g_listFileName.Clear()
             textboxAbsorbance.Text = ""
             textboxConcentration.Text = ""
             textboxIDNumber.Text = 0
@@ -571,39 +595,21 @@ Public Class formProteinAssay
                 End If
             Else
                 'Sample measurement
-                If mint_Records < 8 Then
-                    ' The newest sample is always row 0. While fewer than 8 records exist, rows
-                    ' shift down into the 8 blank rows added when switching to Sample.
-                    For i = mint_Records To 1 Step -1
-                        For j = 0 To 3
-                            gridStandards.Rows(i).Cells(j).Value = gridStandards.Rows(i - 1).Cells(j).Value
-                        Next j
-                    Next i
-                Else
-                    ' From the ninth record on, rows are inserted at the top, so the grid holds
-                    ' exactly mint_Records rows, newest first.
-                    gridStandards.Rows.Insert(0)
-                    gridStandards.Columns(3).Width = 83
-                    gridStandards.Enabled = True
-                End If
-                mint_Records = mint_Records + 1
-                gridStandards.Rows(0).Cells(2).Value = mint_Records
                 textboxIDNumber.Text = CInt(textboxIDNumber.Text) + 1
-
-                gridStandards.Rows(0).Cells(0).Value = textboxSampleID.Text + " -" + textboxIDNumber.Text
-                textboxAbsorbance.Text = String.Format("{0:F4}", gdbl_myCurveArray(mint_pixelValue))
-                gridStandards.Rows(0).Cells(3).Value = textboxAbsorbance.Text
-
                 ' Inverts the fitted line A = slope * C + intercept. Example: intercept 0.05,
                 ' slope 0.002, A 0.45 gives (0.45 - 0.05) / 0.002 = 200. A zero slope gives
                 ' Infinity or NaN in Double arithmetic rather than an exception.
                 singleValue = (gdbl_myCurveArray(mint_pixelValue) - gdbl_regressionIntercept) / gdbl_regressionSlope
-                textboxConcentration.Text = String.Format("{0:F2}", singleValue)
-                gridStandards.Rows(0).Cells(1).Value = textboxConcentration.Text
-                If mint_Records > 0 Then
-                    radiobuttonStandard.Enabled = False
-                    buttonReport.Enabled = True
-                End If
+                Sample_Insert(singleValue)
+
+                ' The curve is archived with its concentration in place of a sample type factor,
+                ' under the extension formHistoryCurves lists for this assay.
+                g_curveInfo.acquisitionDate = Now()
+                g_curveInfo.data_1 = gdbl_myCurveArray
+                g_curveInfo.sampleName = textboxSampleID.Text
+                g_curveInfo.sampleID = textboxIDNumber.Text
+                g_curveInfo.sampleTypeValue = singleValue
+                gf_CurveData_Archive(mint_Records, Choose(gint_ProteinType, "5.bca", "5.bradford", "5.loway"))
             End If
 
             CurvePen.Width = 1
@@ -844,6 +850,38 @@ Public Class formProteinAssay
         PictureBox_Spectrum.Image = bgBitmap1
     End Sub
 
+    ''' <summary>
+    ''' Puts the sample curve in gdbl_myCurveArray with its concentration on top of the sample list,
+    ''' named after textboxSampleID and textboxIDNumber.
+    ''' </summary>
+    Private Sub Sample_Insert(ByVal dblConcentration As Double)
+        If mint_Records < 8 Then
+            ' The newest sample is always row 0. While fewer than 8 records exist, rows
+            ' shift down into the 8 blank rows added when switching to Sample.
+            For i As Integer = mint_Records To 1 Step -1
+                For j As Integer = 0 To 3
+                    gridStandards.Rows(i).Cells(j).Value = gridStandards.Rows(i - 1).Cells(j).Value
+                Next j
+            Next i
+        Else
+            ' From the ninth record on, rows are inserted at the top, so the grid holds
+            ' exactly mint_Records rows, newest first.
+            gridStandards.Rows.Insert(0)
+            gridStandards.Columns(3).Width = 83
+            gridStandards.Enabled = True
+        End If
+        mint_Records = mint_Records + 1
+        gridStandards.Rows(0).Cells(2).Value = mint_Records
+
+        gridStandards.Rows(0).Cells(0).Value = textboxSampleID.Text + " -" + textboxIDNumber.Text
+        textboxAbsorbance.Text = String.Format("{0:F4}", gdbl_myCurveArray(mint_pixelValue))
+        gridStandards.Rows(0).Cells(3).Value = textboxAbsorbance.Text
+        textboxConcentration.Text = String.Format("{0:F2}", dblConcentration)
+        gridStandards.Rows(0).Cells(1).Value = textboxConcentration.Text
+        radiobuttonStandard.Enabled = False
+        buttonReport.Enabled = True
+    End Sub
+
     Private Sub formInitialization()
         textboxIDNumber.Text = 0
 
@@ -852,6 +890,7 @@ Public Class formProteinAssay
 
         Call gf_Array_Clean(2)  'myArrayCurve and myArrayCurve_Blank
         gstr_dataForExport = Nothing
+        g_curveDictionary.Clear()
 
         Array.Clear(gdbl_regression_Concentration, 0, gdbl_regression_Concentration.Length)
         Array.Clear(gdbl_regression_OpticalDensity, 0, gdbl_regression_OpticalDensity.Length)

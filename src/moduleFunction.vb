@@ -1170,6 +1170,123 @@ ErrorHandler:
 
     End Sub
 
+    ''' <summary>
+    ''' Exports the table of a measurement form whose row r holds curve intRows - r: the headers,
+    ''' then the curves oldest first, to Excel, or without Excel to a text report shown in Notepad.
+    ''' </summary>
+    Sub gf_Export_Table(ByVal grid As DataGridView, ByVal intRows As Integer)
+        Dim intColumns As Integer = grid.Columns.Count
+        ReDim gstr_dataForExport(intRows, intColumns - 1)
+        For j As Integer = 0 To intColumns - 1
+            gstr_dataForExport(0, j) = grid.Columns(j).HeaderText
+            For i As Integer = 1 To intRows
+                gstr_dataForExport(i, j) = grid.Rows(intRows - i).Cells(j).Value
+            Next
+        Next
+
+        Dim IsHasError As Boolean = gbln_noExcel
+        If Not IsHasError Then
+            Try
+                gf_Export_To_Excel(intColumns, intRows)
+            Catch ex As Exception
+                MessageBox.Show("Error was occured when export data to Excel." & vbCr & _
+                    "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr & vbCrLf & _
+                    "Click on 'OK' to save your data in txt file.", gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                IsHasError = True
+            End Try
+        End If
+        If IsHasError Then
+            Dim fileName As String = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            gf_Export_To_TextFile(intColumns, intRows, fileName)
+            System.Diagnostics.Process.Start("notepad.exe", fileName)
+        End If
+        ' Marked saved after either Excel or the text file.
+        gbln_measuredDataArchived = True
+    End Sub
+
+    ''' <summary>
+    ''' Asks before a measurement form clears its table. Yes: export, then clear; No: clear;
+    ''' Cancel: keep. After an export a plain Yes/No is enough, whose Yes clears (No).
+    ''' </summary>
+    Function gf_Clear_Confirm() As DialogResult
+        If gbln_measuredDataArchived Then
+            If MessageBox.Show("Are you sure you want to clear the list?", gstr_modelNumber, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                Return DialogResult.No
+            End If
+            Return DialogResult.Cancel
+        End If
+        Return MessageBox.Show("The data  in the table has not been saved." & vbCr & vbCr & _
+            "Yes = save and clear,   No = clear without save,   Cancel = no action.", gstr_modelNumber, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+    End Function
+
+    ''' <summary>
+    ''' Sets up the table of a measurement form: one read-only, unsortable column per header and
+    ''' whole rows selected one at a time.
+    ''' </summary>
+    Sub gf_Grid_Setup(ByVal grid As DataGridView, ByVal strHeaders() As String)
+        With grid
+            .EditMode = DataGridViewEditMode.EditProgrammatically
+            .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            For Each strHeader As String In strHeaders
+                .Columns(.Columns.Add(strHeader, strHeader)).SortMode = DataGridViewColumnSortMode.NotSortable
+            Next
+            .RowHeadersVisible = False
+            .AllowUserToAddRows = False
+            .AllowUserToDeleteRows = False
+            .AllowUserToResizeRows = False
+            .AllowUserToOrderColumns = False
+            .MultiSelect = False
+            .SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Starts a scan of a measurement form: blocks a second scan and the form, waits for the move
+    ''' back to 0.2 mm that the last scan started, and shows the message board.
+    ''' </summary>
+    Sub gf_Scan_Begin(ByVal frm As Form, ByVal bgwMoveBack As BackgroundWorker, ByVal strType As String, ByVal strMessage As String)
+        gbln_isScanFinished = False
+        frm.Enabled = False
+        dlgMessageBoard.lblMeasureType.Text = strType
+        Do While bgwMoveBack.IsBusy
+            dlgMessageBoard.lblMessage.Text = "Moving to position @ 0.2 mm"
+            dlgMessageBoard.Show()
+            Application.DoEvents()
+        Loop
+        dlgMessageBoard.lblMessage.Text = strMessage
+        dlgMessageBoard.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Ends it. With motor control and the low-speed motor the holder then moves back to 0.2 mm in
+    ''' the background, and the worker's RunWorkerCompleted sets gbln_isScanFinished again.
+    ''' </summary>
+    Sub gf_Scan_End(ByVal frm As Form, ByVal bgwMoveBack As BackgroundWorker)
+        frm.Enabled = True
+        dlgMessageBoard.Close()
+        gbln_isScanFinished = True
+        If gbln_isMotorControl AndAlso Not gbln_isMotor_HighSpeed Then bgwMoveBack.RunWorkerAsync()
+    End Sub
+
+    ''' <summary>
+    ''' Saves a picture of the form in the data folder, puts it on the clipboard and opens it in
+    ''' Paint. CopyFromScreen copies whatever is on screen inside the form bounds.
+    ''' </summary>
+    Sub gf_Save_Graphic(ByVal frm As Form)
+        Dim bm As Bitmap = New Bitmap(frm.Bounds.Width, frm.Bounds.Height, Imaging.PixelFormat.Format32bppArgb)
+        Dim g As Graphics = Graphics.FromImage(bm)
+        g.CopyFromScreen(frm.Bounds.X, frm.Bounds.Y, 0, 0, frm.Size, CopyPixelOperation.SourceCopy)
+
+        ' Removes spaces from the title for the file name: "Protein A280" gives "ProteinA280".
+        Dim fileString As String = gstr_archiveFolder_Data & "\" & gstr_fileNameScreenCapture & Join(Split(frm.Text, " "), "") & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        Windows.Forms.Clipboard.SetDataObject(bm, True)
+        bm.Save(fileString, Imaging.ImageFormat.Png)
+        System.Diagnostics.Process.Start("mspaint.exe", fileString)
+        bm.Dispose()
+        g.Dispose()
+    End Sub
+
 
     ' --------------------------------------------------------------------------------
     Function gf_Compare_Absorbance(ByVal intWave As Integer) As Boolean
