@@ -408,6 +408,19 @@ Partial Public Class formMainMenu
         Show_Measurement(formProteinAssay)
     End Sub
 
+    Private Sub buttonUV_VIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonUV_VIS.Click
+        Show_Measurement(formUV_VIS)
+    End Sub
+
+    Private Sub buttonProA280_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonProA280.Click
+        Show_Measurement(formProA280)
+    End Sub
+
+    Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
+        Me.Hide()
+        formHistoryCurves.Show()
+    End Sub
+
     Private Sub buttonCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCheck.Click
         Me.Hide()
         formLightIntegration.Show()
