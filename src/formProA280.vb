@@ -85,7 +85,7 @@ Public Class formProA280
         ' grid and curves exist.
         g_isFormLoading = False
         If mint_Records > 0 Then
-            gridRecord.Rows(0).Selected = True
+            gridRecord.CurrentCell = gridRecord.Rows(0).Cells(0)
             Set_MaxAbsorbance()
         End If
     End Sub
@@ -181,7 +181,7 @@ Public Class formProA280
         gf_CurveData_Archive(mint_Records, "5.pro")
         gridRecord.Rows.Insert(0)
         Update_Displaying(mint_Records)
-        gridRecord.Rows(0).Selected = True
+        gridRecord.CurrentCell = gridRecord.Rows(0).Cells(0)
         Set_MaxAbsorbance()
 
         ' Marks the table as unsaved so Clear Data Table offers to save first.
@@ -306,6 +306,8 @@ Public Class formProA280
         gf_Array_Clean(2)
         gstr_dataForExport = Nothing
         g_curveDictionary.Clear()
+        ' No curve is left for the wavelength cursor to read.
+        gdbl_myCurveArray = Nothing
 
         textboxAbsorbance.Text = ""
         textboxAbsorbance280.Text = ""

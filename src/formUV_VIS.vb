@@ -93,7 +93,7 @@ Public Class formUV_VIS
         ' grid and curves exist.
         g_isFormLoading = False
         If mint_Records > 0 Then
-            gridRecord.Rows(0).Selected = True
+            gridRecord.CurrentCell = gridRecord.Rows(0).Cells(0)
             Set_MaxAbsorbance()
         End If
     End Sub
@@ -195,7 +195,7 @@ Public Class formUV_VIS
         gf_CurveData_Archive(mint_Records, mstr_fileNames(comboboxMethod.SelectedIndex))
         gridRecord.Rows.Insert(0)
         Update_Displaying(mint_Records)
-        gridRecord.Rows(0).Selected = True
+        gridRecord.CurrentCell = gridRecord.Rows(0).Cells(0)
         Set_MaxAbsorbance()
 
         ' Marks the table as unsaved so Clear Data Table offers to save first.
@@ -302,6 +302,8 @@ Public Class formUV_VIS
         gf_Array_Clean(2)
         gstr_dataForExport = Nothing
         g_curveDictionary.Clear()
+        ' No curve is left for the wavelength cursor to read.
+        gdbl_myCurveArray = Nothing
 
         textboxAbsorbance.Text = ""
         textboxAbsorbance02.Text = ""

@@ -1281,8 +1281,10 @@ ErrorHandler:
         ' Removes spaces from the title for the file name: "Protein A280" gives "ProteinA280".
         Dim fileString As String = gstr_archiveFolder_Data & "\" & gstr_fileNameScreenCapture & Join(Split(frm.Text, " "), "") & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
         Windows.Forms.Clipboard.SetDataObject(bm, True)
-        bm.Save(fileString, Imaging.ImageFormat.Png)
-        System.Diagnostics.Process.Start("mspaint.exe", fileString)
+        Using stream As New FileStream(fileString, FileMode.Create)
+            bm.Save(stream, Imaging.ImageFormat.Png)
+        End Using
+        System.Diagnostics.Process.Start("mspaint.exe", """" & fileString & """")
         bm.Dispose()
         g.Dispose()
     End Sub
