@@ -411,11 +411,11 @@ Partial Public Class formMainMenu
     End Sub
 
     Private Sub buttonUV_VIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonUV_VIS.Click
-        Show_Measurement(formUV_VIS)
+        Show_Measurement(Function() formUV_VIS)
     End Sub
 
     Private Sub buttonProA280_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonProA280.Click
-        Show_Measurement(formProA280)
+        Show_Measurement(Function() formProA280)
     End Sub
 
     Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
