@@ -2887,11 +2887,11 @@ ErrorHandler:
         Dim strExtension As String = Path.GetExtension(g_listFileName(0))
         If ".uv" = strExtension Then
             numberOfCurve = 2
-            strTitle += "@ 1.0 mm"
+            strTitle += " @ 1.0 mm"
         ElseIf ".uv1" = strExtension Then
-            strTitle += "@ 1.0 mm"
+            strTitle += " @ 1.0 mm"
         ElseIf ".uv2" = strExtension Then
-            strTitle += "@ 0.2 mm"
+            strTitle += " @ 0.2 mm"
         End If
 
         'Start the raw-data storage operation with appropriate error-trapping.
@@ -2904,7 +2904,7 @@ ErrorHandler:
             oExcel.Cells(1, 1) = "WaveLength"
             oExcel.Cells(1, 2) = strTitle
             If (numberOfCurve = 2) Then
-                oExcel.Cells(1, 3) = "Absorbancd @ 0.2 mm"
+                oExcel.Cells(1, 3) = "Absorbance @ 0.2 mm"
             End If
 
             For i As Integer = g_MyWindow.MinWave To g_MyWindow.MaxWave
