@@ -216,6 +216,8 @@ Partial Public Class formMainMenu
         End If
 
         g_detectorConnected.serialNumber = wrapper.getSerialNumber(0)
+        Call gf_Communication_with_Spectrometer()
+        'After it, so that the curve calibration and gIntercept agree (USB4000 shift included).
         Call Get_Control_Coefficient()
         ReDim gdbl_tempDataBlank_02mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataBlank_10mm(g_numberOfPixels - 1)
@@ -225,7 +227,6 @@ Partial Public Class formMainMenu
         ReDim gdbl_tempDataAbsorbance_10mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataNoise_02mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataNoise_10mm(g_numberOfPixels - 1)
-        Call gf_Communication_with_Spectrometer()
 
         bgwDataScan.ReportProgress(50, "Reading the instrument's configuration ......")
         gdbl_memoryUSB = wrapper.getFeatureControllerIrradianceCalibrationFactor(0).getIrradianceCalibrationFactors()
