@@ -148,6 +148,8 @@ Public Class dlgSystemConfiguration
             Me.Size = New Size(550, Me.Height)
             OK_Button.Left = 350
             Cancel_Button.Left = 440
+            ' The buttons move under the warning label, which would otherwise cover them.
+            Label7.SendToBack()
             grpEngineerData.Visible = gbln_isEngineerMode
         End If
 

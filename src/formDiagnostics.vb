@@ -665,7 +665,7 @@ Public Class formDiagnostics
         strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
         ' Passing True keeps the image on the clipboard after the application exits.
         Clipboard.SetDataObject(objBitmap, True)
-        strScreenFileName = gstr_archiveFolder_Data + "\" + strScreenFileName
+        strScreenFileName = IO.Path.Combine(gstr_archiveFolder_Data, strScreenFileName)
 
         objBitmap.Save(strScreenFileName, System.Drawing.Imaging.ImageFormat.Png)
 
@@ -1491,7 +1491,7 @@ Public Class formDiagnostics
                 'Saving to system drive.
                 Dim strScreenFileName As String = "DiagnosticReport"
                 strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
-                strScreenFileName = gstr_archiveFolder_Data + "\" + strScreenFileName
+                strScreenFileName = IO.Path.Combine(gstr_archiveFolder_Data, strScreenFileName)
                 myReportBitmap.Save(strScreenFileName, System.Drawing.Imaging.ImageFormat.Png)
                 System.Diagnostics.Process.Start("mspaint.exe", strScreenFileName)
 

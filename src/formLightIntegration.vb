@@ -782,7 +782,7 @@ Public Class formLightIntegration
         filename = gstr_fileNameScreenCapture + filename + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
 
         Clipboard.SetDataObject(bmp, True)
-        filename = gstr_archiveFolder_Data & "\" & filename
+        filename = IO.Path.Combine(gstr_archiveFolder_Data, filename)
 
         bmp.Save(filename, Imaging.ImageFormat.Png)
         Process.Start("mspaint.exe", filename)
