@@ -19,9 +19,6 @@ Public Class dlgSystemConfiguration
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim sng_integrationTime As Integer
 
-        ' The result is set before validating. If validation fails, mbln_isClose is False and
-        ' FormClosing cancels the Close below, so the dialog stays open for correction.
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Call Validation()
 
         If mbln_isClose Then
@@ -46,7 +43,9 @@ Public Class dlgSystemConfiguration
         End If
 
         ' Close runs on every path. Whether the dialog really closes is decided by mbln_isClose in
-        ' FormClosing.
+        ' FormClosing, which may already run when the result is set, so the result comes after the
+        ' validation. If validation fails, FormClosing cancels and the dialog stays open.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
@@ -54,8 +53,6 @@ Public Class dlgSystemConfiguration
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Dim strMessage As String
         Dim result As DialogResult
-
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
         mbln_isClose = True
         ' Save is enabled only when Track_Changes found a difference or the stored data are
@@ -69,6 +66,8 @@ Public Class dlgSystemConfiguration
                 mbln_isClose = False
             End If
         End If
+        ' Set after the question, since FormClosing may already run when the result is set.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
 
     End Sub
@@ -94,6 +93,8 @@ Public Class dlgSystemConfiguration
         mbln_isEditEnabled = False
 
         btnEraseUSB.Visible = gbln_isEngineerMode
+        ' Cancel sets the result itself after its question, so that a No keeps the dialog open.
+        Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.None
         Try
             ' Slot 0 holds the control version, and Validation forbids 0 there, so a zero means
             ' the memory holds no configuration. If the array is missing or empty, reading it
