@@ -1,0 +1,136 @@
+Imports System.IO
+Imports System.Reflection
+
+Public Class DiagnosticsTests
+
+    'A standard whose 10 mm absorbance at 350 nm is given; none at the 600 nm baseline.
+    Private Const Standard As String = "220 8.0" & vbLf & "260 7.8" & vbLf & "280 7.7" & vbLf & "350 {0}" & vbLf & "550 0" & vbLf & "900 0"
+
+    'Utilities > Diagnostics, a blank, then Standard.
+    Private Shared Function Open_Diagnostics() As formDiagnostics
+        Instrument.Start().buttonDiagnostics.PerformClick()
+        Dim diagnostics As formDiagnostics = Q5000.My.MyProject.Forms.formDiagnostics
+        Instrument.PutSample("")
+        diagnostics.buttonBlank.PerformClick()
+        diagnostics.optStandardTest.PerformClick()
+        Return diagnostics
+    End Function
+
+    'Measures a standard; gives what its record must show at 350 nm: the 1 mm and 0.2 mm
+    'absorbances less the baseline, times the CCEs.
+    Private Shared Function Measure(ByVal diagnostics As formDiagnostics, ByVal strAbsorbance As String, ByVal cce10mm As Single, ByVal cce02mm As Single) As Double()
+        Instrument.PutSample(String.Format(Standard, strAbsorbance))
+        diagnostics.buttonMeasure.PerformClick()
+        Dim p350 As Integer = gf_WavelengthToPixel(350)
+        Dim p600 As Integer = gf_WavelengthToPixel(600)
+        Return {(gdbl_tempDataAbsorbance_10mm(p350) - gdbl_tempDataAbsorbance_10mm(p600)) * cce10mm,
+                (gdbl_tempDataAbsorbance_02mm(p350) - gdbl_tempDataAbsorbance_02mm(p600)) * cce02mm}
+    End Function
+
+    Private Shared Function Cell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer) As String
+        Return CStr(grid.Rows(row).Cells(column).Value)
+    End Function
+
+    <Fact>
+    Public Sub CustomerMeasuresStandardsWithTheDetectorCceReportsAndDeletesARecord()
+        Engineer_Mode(False)
+        Dim diagnostics As formDiagnostics = Open_Diagnostics()
+        Try
+            Dim first() As Double = Measure(diagnostics, "7.61", 1.025F, 0.98F)
+            Dim second() As Double = Measure(diagnostics, "6.74", 1.025F, 0.98F)
+
+            'Newest first: No., 1 mm pass, error, Abs 350 ... 0.2 mm pass, error, Abs350.
+            Assert.Equal({"2", "Fail", (second(0) - 0.674).ToString("0.0000"), second(0).ToString("0.0000")},
+                         {Cell(diagnostics.gridRecord, 0, 0), Cell(diagnostics.gridRecord, 0, 1), Cell(diagnostics.gridRecord, 0, 2), Cell(diagnostics.gridRecord, 0, 3)})
+            Assert.Equal({"Pass", first(0).ToString("0.0000"), "Pass", first(1).ToString("0.0000")},
+                         {Cell(diagnostics.gridRecord, 1, 1), Cell(diagnostics.gridRecord, 1, 3), Cell(diagnostics.gridRecord, 1, 7), Cell(diagnostics.gridRecord, 1, 9)})
+            Assert.Equal("Fail", Cell(diagnostics.gridRecord, 0, 7))
+            'Target, Current, Average, Maximum, Minimum, Error (max), STD DEV (of n).
+            Dim summary As DataGridView = diagnostics.gridSummary
+            Assert.Equal("0.6740", Cell(summary, 0, 1))
+            Assert.Equal((first(0) + second(0)) / 2, CDbl(Cell(summary, 2, 1)), 4)
+            Assert.Equal(first(0), CDbl(Cell(summary, 3, 1)), 4)
+            Assert.Equal(second(0) - 0.674, CDbl(Cell(summary, 5, 1)), 4)
+            Assert.Equal((first(0) - second(0)) / 2, CDbl(Cell(summary, 6, 1)), 4)
+            Assert.Equal((first(1) - second(1)) / 2, CDbl(Cell(summary, 6, 2)), 4)
+
+            'Report: the product information, then the report's picture in the data folder.
+            g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0.05
+            Instrument.Answer("dlgProductInfo", Sub(dialog As dlgProductInfo)
+                                                    dialog.txtProductSerialNumber.Text = "654321"
+                                                    dialog.OK_Button.PerformClick()
+                                                End Sub)
+            diagnostics.ReportToolStripMenuItem.PerformClick()
+            Assert.Single(Directory.GetFiles(gstr_archiveFolder_Data, "imgDiagnosticReport_*.png"))
+            Assert.Equal("654321", g_myReportData.productSerialNumber)
+            Assert.Equal(0.05F, g_myReportData.acceptableStdDeviation10mm)
+            Assert.Equal(second(0), gdbl_Report10mm(2), 4)
+            Assert.Equal(first(1), gdbl_Report02mm(1), 4)
+
+            'Delete removes record 1; the other becomes record 1 and the summary is its own.
+            diagnostics.gridRecord.ClearSelection()
+            diagnostics.gridRecord.Rows(1).Selected = True
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(diagnostics.gridRecord, {New KeyEventArgs(Keys.Delete)})
+            Assert.Equal({"1", second(0).ToString("0.0000")}, {Cell(diagnostics.gridRecord, 0, 0), Cell(diagnostics.gridRecord, 0, 3)})
+            Assert.Equal(second(0), CDbl(Cell(summary, 2, 1)), 4)
+            Assert.Equal("0.0000", Cell(summary, 6, 1))
+        Finally
+            g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0
+            diagnostics.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EngineerOptionsReachTheMeasurementAndTheCalibrationWorkbookReadsBack()
+        Engineer_Mode(True)
+        Dim diagnostics As formDiagnostics = Open_Diagnostics()
+        Dim strLocation As String = g_MySystemInfo.Location
+        Try
+            Instrument.Answer("dlgDiagnosticOption", Sub(dialog As dlgDiagnosticOption)
+                                                         dialog.optDiagnostic.Checked = True
+                                                         dialog.txtCCE_Diagnostic10mm.Text = "1.05"
+                                                         dialog.txtCCE_Diagnostic02mm.Text = "0.95"
+                                                         dialog.txtTarget10mm.Text = "0.7"
+                                                         dialog.buttoneApplyCCE.PerformClick()
+                                                         dialog.btnOK.PerformClick()
+                                                     End Sub)
+            diagnostics.OptionsToolStripMenuItem.PerformClick()
+            Assert.True(diagnostics.Enabled)
+            Assert.Equal({"1.0500", "0.9500", "0.7000", "0.1400"}, {Cell(diagnostics.gridSummary, 0, 1), Cell(diagnostics.gridSummary, 0, 2), Cell(diagnostics.gridSummary, 1, 1), Cell(diagnostics.gridSummary, 1, 2)})
+            Assert.Equal(1.05F, g_detectorConnected.valueAdjustment10mm)
+            Dim record() As Double = Measure(diagnostics, "7.61", 1.05F, 0.95F)
+            Assert.Equal({record(0).ToString("0.0000"), record(1).ToString("0.0000")}, {Cell(diagnostics.gridRecord, 0, 3), Cell(diagnostics.gridRecord, 0, 9)})
+
+            'A calibration of two records, archived as a workbook and read back as a report.
+            Instrument.Answer("dlgDiagnosticOption", Sub(dialog As dlgDiagnosticOption)
+                                                         dialog.optCalibration.Checked = True
+                                                         dialog.btnOK.PerformClick()
+                                                     End Sub)
+            diagnostics.OptionsToolStripMenuItem.PerformClick()
+            Dim first() As Double = Measure(diagnostics, "7.61", 1, 1)
+            Dim second() As Double = Measure(diagnostics, "7.7", 1, 1)
+            g_MySystemInfo.Location = Path.Combine(Instrument.Root, "Reports")
+            Directory.CreateDirectory(g_MySystemInfo.Location)
+            Instrument.Answer("Form", Sub(box)
+                                          box.Controls.OfType(Of TextBox)().First().Text = "777001"
+                                          box.AcceptButton.PerformClick()
+                                      End Sub)
+            diagnostics.ReportToolStripMenuItem.PerformClick()
+
+            Assert.True(Report_LoadFromExcel(Directory.GetFiles(g_MySystemInfo.Location, "777001_USB4C00001_*.xls").Single()))
+            'The workbook keeps the records as the grid shows them, to 4 decimals.
+            Dim average As Double = (Math.Round(first(0), 4) + Math.Round(second(0), 4)) / 2
+            Assert.Equal({"777001", "USB4C00001", "2"}, {g_myReportData.productSerialNumber, g_myReportData.detectorSerialNumber, CStr(g_myReportData.Replicates)})
+            'Calibration: the CCE brings the average onto the target.
+            Assert.Equal(CInt(0.7 / average * 1000).ToString("0000") & CInt(0.14 / ((Math.Round(first(1), 4) + Math.Round(second(1), 4)) / 2) * 1000).ToString("0000") & "-1000010000", g_myReportData.CCE)
+            Assert.Equal(0.7, g_myReportData.averageAbsorbance10mm, 4)
+            Assert.Equal(Math.Abs(Math.Round(first(0), 4) - Math.Round(second(0), 4)) / 2 * 0.7 / average, g_myReportData.measurementStdDeviation10mm, 4)
+        Finally
+            g_MySystemInfo.Location = strLocation
+            g_detectorConnected.valueAdjustment10mm = 1.025F
+            g_detectorConnected.valueAdjustment02mm = 0.98F
+            diagnostics.Dispose()
+            Engineer_Mode(False)
+        End Try
+    End Sub
+End Class
