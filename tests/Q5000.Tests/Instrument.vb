@@ -28,8 +28,31 @@ Public Module Instrument
         Return m
     End Function
 
+    Private mInstrument As CalibrationInfo
+    Private mConfiguration As SystemConfiguration
+    Private mSystemInfo As SystemConfig
+    Private mDyes() As FluorescentDye
+
     Public Function Start() As formMainMenu
         If mMenu IsNot Nothing Then
+            'Each test starts from the instrument as it started: what an earlier test changed goes back.
+            g_detectorConnected = mInstrument
+            g_systemConfiguration = mConfiguration
+            g_MySystemInfo = mSystemInfo
+            g_strDye = CType(mDyes.Clone(), FluorescentDye())
+            gdbl_memoryUSB = Memory()
+            wrapper.getFeatureControllerIrradianceCalibrationFactor(0).setIrradianceCalibrationFactors(gdbl_memoryUSB)
+            gstr_modelName = "Galtadex"
+            gstr_modelNumber = "Q5000"
+            gbln_isEngineerMode = False
+            gint_operatingMode = CUSTOMER_MODE
+            gsng_calculatedCCE_10mm = 1
+            gsng_calculatedCCE_02mm = 1
+            gstr_diagnosticType = gn_Diagnostic
+            g_isFormLoading = True
+            gbln_viewHistory = False
+            g_listFileName.Clear()
+            PutSample("")
             Return mMenu
         End If
         PutSample("")
@@ -62,6 +85,10 @@ Public Module Instrument
         mMenu.Show()
         WaitFor(Function() mMenu.gpbxPathControlMode.Visible)
         mMenu.buttonOK.PerformClick()
+        mInstrument = g_detectorConnected
+        mConfiguration = g_systemConfiguration
+        mSystemInfo = g_MySystemInfo
+        mDyes = CType(g_strDye.Clone(), FluorescentDye())
         Return mMenu
     End Function
 
