@@ -606,7 +606,7 @@ Public Class formMicroArray
         ' True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmpCapture, True)
 
-        FileName = gstr_archiveFolder_Data & "\" & FileName
+        FileName = IO.Path.Combine(gstr_archiveFolder_Data, FileName)
         '''' to clipboard and save 
         bmpCapture.Save(FileName, System.Drawing.Imaging.ImageFormat.Png)
         Process.Start("mspaint.exe", FileName)
@@ -825,13 +825,15 @@ Public Class formMicroArray
                 textboxAbsorbance260vs280.Text = gridRecord.Rows(idxSelectedRow).Cells(8).Value
                 textboxConcentration.Text = gridRecord.Rows(idxSelectedRow).Cells(9).Value
                 ' Dye 2 is set to "None" first so the duplicate check in the dye 1 handler does
-                ' not reject the row's dye 1 because of dye 2's previous choice.
+                ' not reject the row's dye 1 because of dye 2's previous choice. That writes
+                ' "None" into the row, so the row's dye 2 is read before.
+                Dim nameRowDye2 As String = gridRecord.Rows(idxSelectedRow).Cells(14).Value
                 comboboxDye2.Text = "None"
                 comboboxDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(10).Value
                 textboxWaveDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(11).Value
                 textboxAbsorbanceDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(12).Value
                 textboxConcentrationDye1.Text = gridRecord.Rows(idxSelectedRow).Cells(13).Value
-                comboboxDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(14).Value
+                comboboxDye2.Text = nameRowDye2
                 textboxWaveDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(15).Value
                 textboxAbsorbanceDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(16).Value
                 textboxConcentrationDye2.Text = gridRecord.Rows(idxSelectedRow).Cells(17).Value
@@ -1032,7 +1034,8 @@ Public Class formMicroArray
         End If
 
         ''''    calculate dye2 absorbance and concentration and write into textbox
-        If (comboboxDye2.Text <> "None") And (comboboxDye2.Text <> "") Then
+        ' Dye 2 may show its designer text, no dye of the list (see Load).
+        If (comboboxDye2.Text <> "None") And (comboboxDye1.Items.IndexOf(comboboxDye2.Text) <> -1) Then
             ' Both combo boxes are filled with the same list in Load, so dye 1's list gives the
             ' same index as dye 2's.
             i = comboboxDye1.Items.IndexOf(comboboxDye2.Text)
