@@ -2,16 +2,13 @@ Imports System.IO
 
 ''' <summary>
 ''' formDyeList and formDyeEditor from the main menu's Dye Editor button. Each test starts from the
-''' list *Cy3 (built in) and TestDye, as read from Dye.dat, and puts the start's list back after.
+''' list *Cy3 (built in) and TestDye, as read from Dye.dat.
 ''' </summary>
 Public Class DyeListTests
     Implements IDisposable
 
-    Private ReadOnly mStartDyes() As FluorescentDye
-
     Public Sub New()
         Dim menu As formMainMenu = Instrument.Start()
-        mStartDyes = CType(g_strDye.Clone(), FluorescentDye())
         Array.Clear(g_strDye, 0, g_strDye.Length)
         g_strDye(0).asterisk = "*"
         g_strDye(0).name = "Cy3"
@@ -28,7 +25,6 @@ Public Class DyeListTests
     Public Sub Dispose() Implements IDisposable.Dispose
         gbln_DyeChanged = False
         Q5000.My.MyProject.Forms.formDyeList.Dispose()
-        g_strDye = mStartDyes
     End Sub
 
     Private Shared Function List() As formDyeList
@@ -93,7 +89,7 @@ Public Class DyeListTests
     End Sub
 
     <Fact>
-    Public Sub ExitSavesTheChangedListWhichComesBackAtTheNextStartAndReachesMicroArray()
+    Public Sub ExitSavesTheChangedListWhichComesBackAtTheNextStartAndReachesTheDyeForms()
         List.buttonAdd.PerformClick()
         Enter("Saved", "98765", "700")
         Instrument.Answer("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes)
@@ -114,5 +110,8 @@ Public Class DyeListTests
         menu.buttonMicroArray.PerformClick()
         Assert.Contains("Saved", Q5000.My.MyProject.Forms.formMicroArray.comboboxDye1.Items.Cast(Of String)())
         Q5000.My.MyProject.Forms.formMicroArray.Dispose()
+        menu.buttonLabeledProteins.PerformClick()
+        Assert.Contains("Saved", Q5000.My.MyProject.Forms.formLabeledProteins.comboboxDye2.Items.Cast(Of String)())
+        Q5000.My.MyProject.Forms.formLabeledProteins.Dispose()
     End Sub
 End Class
