@@ -381,7 +381,7 @@ Partial Class formRegressionCurve
         Me.nmcMaxAbsorbance.Name = "nmcMaxAbsorbance"
         Me.nmcMaxAbsorbance.Size = New System.Drawing.Size(61, 20)
         Me.nmcMaxAbsorbance.TabIndex = 116
-        Me.nmcMaxAbsorbance.Value = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.nmcMaxAbsorbance.Value = New Decimal(New Integer() {20, 0, 0, 65536})
         '
         'Panel1
         '

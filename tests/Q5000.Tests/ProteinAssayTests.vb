@@ -287,6 +287,7 @@ Public Class ProteinAssayTests
                              Assert.Equal(first, curve.gridAbsorbance.Rows(3).Cells(4).Value)
                              Assert.Equal(average, curve.gridAbsorbance.Rows(3).Cells(3).Value)
                              Assert.Equal("4", curve.txtPoints.Text)
+                             Assert.Equal(2D, curve.nmcMaxAbsorbance.Value)
                              ClickCell(curve.gridAbsorbance, 3, 5)
                              curve.btnIgnoreSelected.PerformClick()
                              Assert.Equal(first, curve.gridAbsorbance.Rows(3).Cells(3).Value)
