@@ -2051,6 +2051,9 @@ ErrorHandler:
         g_myReportData.acceptableStdDeviation02mm = g_MySystemInfo.SpecValue.AcceptableStdDev02mm
         g_myReportData.acceptableStdDeviation10mm = g_MySystemInfo.SpecValue.AcceptableStdDev10mm
         g_myReportData.targetAbsorbance10mm = g_MySystemInfo.SpecValue.Target10mm
+        ' The workbook holds no software version; the report shows this program's, as formDiagnostics
+        ' hands it on.
+        g_myReportData.softwareVersion = gstr_softwareVersion
         ' The 0.2 mm target is one fifth of the 1.0 mm target, matching the path ratio. For
         ' example, a target of 10 becomes 2.
         g_myReportData.targetAbsorbance02mm = g_MySystemInfo.SpecValue.Target10mm / 5

@@ -133,4 +133,74 @@ Public Class DiagnosticsTests
             Engineer_Mode(False)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ConfigIsSavedToConfigPhtAndReadBackAtTheNextStart()
+        Dim menu As formMainMenu = Engineer_Mode(True)
+        Dim saved As SystemConfig = g_MySystemInfo
+        Dim strFile As String = Path.Combine(gstr_archiveFolder_Source, "Config.pht")
+        Dim bytes() As Byte = File.ReadAllBytes(strFile)
+        menu.buttonDiagnostics.PerformClick()
+        Dim diagnostics As formDiagnostics = Q5000.My.MyProject.Forms.formDiagnostics
+        Try
+            Instrument.Answer("dlgConfiguration", Sub(dialog As dlgConfiguration)
+                                                      dialog.txtCompanyName.Text = "Dev Lab"
+                                                      dialog.txtLogFileName.Text = "log6"
+                                                      dialog.txtCalibration.Text = "cal"
+                                                      dialog.txtDiagnostic.Text = "diag"
+                                                      dialog.txtTarget10mm.Text = "0.65"
+                                                      dialog.txtStandardDeviation10mm.Text = "0.02"
+                                                      dialog.btnSave.PerformClick()
+                                                  End Sub)
+            diagnostics.ConfigToolStripMenuItem.PerformClick()
+
+            'Read back as the start reads it.
+            g_MySystemInfo = New SystemConfig
+            Dim intFile As Integer = FreeFile()
+            FileOpen(intFile, strFile, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+            FileGet(intFile, g_MySystemInfo)
+            FileClose(intFile)
+            Assert.Equal({"Dev Lab", "log6", "cal", "diag"}, {g_MySystemInfo.Company.Name, g_MySystemInfo.LogFileName, g_MySystemInfo.CalibrationPrefix, g_MySystemInfo.DiagnosticPrefix})
+            Assert.Equal({0.65F, 0.13F, 0.02F}, {g_MySystemInfo.SpecValue.Target10mm, g_MySystemInfo.SpecValue.Target02mm, g_MySystemInfo.SpecValue.AcceptableStdDev10mm})
+        Finally
+            g_MySystemInfo = saved
+            File.WriteAllBytes(strFile, bytes)
+            diagnostics.Dispose()
+            Engineer_Mode(False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheDiagnosticReportShowsAWorkbookAndDrawsItsPage()
+        Engineer_Mode(False)
+        Dim strFile As String = Path.Combine(Instrument.Root, "report.xls")
+        File.WriteAllLines(strFile, {"[Sheet1]", "Date" & vbTab & "2026-03-04", "Measurement Type" & vbTab & "Diagnostic", "SerialNumber" & vbTab & "777002",
+                                     "Detector S/N" & vbTab & "USB4C00001", "Replicates" & vbTab & "3", "Light Instensity" & vbTab & "10000" & vbTab & "9000",
+                                     "CCE" & vbTab & "1.025" & vbTab & "0.98", "Record No." & vbTab & "1.0 mm" & vbTab & "0.2 mm",
+                                     "1" & vbTab & "0.69" & vbTab & "0.139", "2" & vbTab & "0.70" & vbTab & "0.140", "3" & vbTab & "0.71" & vbTab & "0.141"})
+        g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0.01
+        Assert.True(Report_LoadFromExcel(strFile))
+        Using report As New formDiagnosticReport
+            report.Show()
+            'Product: model, serial, detector, software, CCE code.
+            Assert.Equal({"777002", "USB4C00001", "10250980-1000009000"}, {report.gridProductInfo.Rows(1).Cells(1).Value, report.gridProductInfo.Rows(2).Cells(1).Value, report.gridProductInfo.Rows(4).Cells(1).Value})
+            'Target, replicates, acceptable, measured deviation (of n), status.
+            Assert.Equal({"0.7000", "3", "0.0100", "0.0082", "Pass"}, Enumerable.Range(0, 5).Select(Function(i) CStr(report.gridDiagnosticSummary.Rows(i).Cells(1).Value)))
+            Assert.Equal("Fail", report.gridDiagnosticSummary.Rows(4).Cells(2).Value)
+            report.gridProductInfo.CurrentCell = report.gridProductInfo.Rows(1).Cells(1)
+            report.gridDiagnosticSummary.CurrentCell = report.gridDiagnosticSummary.Rows(1).Cells(1)
+            Assert.Empty(report.gridProductInfo.SelectedCells)
+            Assert.Empty(report.gridDiagnosticSummary.SelectedCells)
+
+            'Its page, drawn on a letter-size picture as no printer is installed here.
+            Dim page As New System.Drawing.Bitmap(850, 1100)
+            Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(page)
+                g.Clear(System.Drawing.Color.White)
+                Dim args As New Drawing.Printing.PrintPageEventArgs(g, New System.Drawing.Rectangle(100, 100, 650, 900), New System.Drawing.Rectangle(0, 0, 850, 1100), Nothing)
+                GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(report.PrintDocument1, {args})
+            End Using
+            Assert.True(Enumerable.Range(0, 1100).Count(Function(y) page.GetPixel(425, y).R < 128) > 20)
+        End Using
+        g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0
+    End Sub
 End Class

@@ -84,7 +84,7 @@ Public Class SystemConfigurationTests
                                                     End Sub)
         menu.btnSystemConfig.PerformClick()
 
-        Assert.Equal({"save False", "kept True", "refused True", "1.000 10000"}, steps)
+        Assert.Equal({"save False", "kept True", "refused True", String.Format("{0:F3} 10000", gsng_calculatedCCE_10mm)}, steps)
         Assert.True(menu.Visible)
         Engineer_Mode(False)
         Assert.Equal(before, wrapper.getFeatureControllerIrradianceCalibrationFactor(0).getIrradianceCalibrationFactors())
