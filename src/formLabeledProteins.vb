@@ -95,7 +95,7 @@ Public Class formLabeledProteins
             .Columns.Add("abc7", "260A(10mm)")
             .Columns.Add("abc8", "280A(10mm)")
             .Columns.Add("abc9", "260/280")
-            .Columns.Add("abc10", "ng/uL")
+            .Columns.Add("abc10", "mg/ml")
             .Columns.Add("abc11", "Dye 1")
             .Columns.Add("abc12", "WL(nm)")
             .Columns.Add("abc13", "Abs(10mm)")
@@ -539,7 +539,7 @@ Public Class formLabeledProteins
 
         ' Passing True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmp_Snapshot, True)
-        str_formatFileName = gstr_archiveFolder_Data & "\" & str_formatFileName
+        str_formatFileName = IO.Path.Combine(gstr_archiveFolder_Data, str_formatFileName)
         bmp_Snapshot.Save(str_formatFileName, Imaging.ImageFormat.Png)
         System.Diagnostics.Process.Start("mspaint.exe", str_formatFileName)
         bmp_Snapshot.Dispose()
@@ -754,13 +754,15 @@ Public Class formLabeledProteins
                 textboxConcentration.Text = gridRecord.Rows.Item(index).Cells(9).Value
                 ' Dye 2 is set to "None" first. Otherwise, loading Dye 1 with the dye that Dye 2
                 ' still shows would be rejected by the duplicate check in
-                ' comboboxDye1_SelectedIndexChanged.
+                ' comboboxDye1_SelectedIndexChanged. That writes "None" into the row, so the row's
+                ' Dye 2 is read before.
+                Dim str_RowDye2 As String = gridRecord.Rows.Item(index).Cells(14).Value
                 comboboxDye2.Text = "None"
                 comboboxDye1.Text = gridRecord.Rows.Item(index).Cells(10).Value
                 textboxWaveDye1.Text = gridRecord.Rows.Item(index).Cells(11).Value
                 textboxAbsorbanceDye1.Text = gridRecord.Rows.Item(index).Cells(12).Value
                 textboxConcentrationDye1.Text = gridRecord.Rows.Item(index).Cells(13).Value
-                comboboxDye2.Text = gridRecord.Rows.Item(index).Cells(14).Value
+                comboboxDye2.Text = str_RowDye2
                 textboxWaveDye2.Text = gridRecord.Rows.Item(index).Cells(15).Value
                 textboxAbsorbanceDye2.Text = gridRecord.Rows.Item(index).Cells(16).Value
                 textboxConcentrationDye2.Text = gridRecord.Rows.Item(index).Cells(17).Value
@@ -920,7 +922,8 @@ Public Class formLabeledProteins
             textboxConcentrationDye1.Text = String.Format("{0:F3}", concentration_1)
         End If
 
-        If Not (comboboxDye2.Text = "None" Or comboboxDye2.Text = "") Then
+        ' Dye 2 may show its designer text, no dye of the list (see Load).
+        If Not (comboboxDye2.Text = "None" Or comboboxDye1.Items.IndexOf(comboboxDye2.Text) = -1) Then
             pIndex = comboboxDye1.Items.IndexOf(comboboxDye2.Text)
             wavelength = g_strDye(pIndex).wave
             waveIndex = gf_WavelengthToPixel(wavelength)

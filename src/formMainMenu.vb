@@ -173,6 +173,8 @@ Partial Public Class formMainMenu
         End If
 
         bgwDataScan.WorkerReportsProgress = True
+        bgwDataScan.WorkerSupportsCancellation = True
+        bgwGPIO.WorkerSupportsCancellation = True
         tmrLoading.Interval = 100
         tmrProgressBar.Interval = 100
         tmrInitialization.Interval = 200
@@ -214,6 +216,8 @@ Partial Public Class formMainMenu
         End If
 
         g_detectorConnected.serialNumber = wrapper.getSerialNumber(0)
+        Call gf_Communication_with_Spectrometer()
+        'After it, so that the curve calibration and gIntercept agree (USB4000 shift included).
         Call Get_Control_Coefficient()
         ReDim gdbl_tempDataBlank_02mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataBlank_10mm(g_numberOfPixels - 1)
@@ -223,7 +227,6 @@ Partial Public Class formMainMenu
         ReDim gdbl_tempDataAbsorbance_10mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataNoise_02mm(g_numberOfPixels - 1)
         ReDim gdbl_tempDataNoise_10mm(g_numberOfPixels - 1)
-        Call gf_Communication_with_Spectrometer()
 
         bgwDataScan.ReportProgress(50, "Reading the instrument's configuration ......")
         gdbl_memoryUSB = wrapper.getFeatureControllerIrradianceCalibrationFactor(0).getIrradianceCalibrationFactors()
@@ -368,28 +371,30 @@ Partial Public Class formMainMenu
 
     ''' <summary>
     ''' Hides the menu and shows a measurement form; the form shows the menu again when it closes.
+    ''' The form is made only after g_isFormLoading is set, as its designer values raise its
+    ''' handlers.
     ''' </summary>
-    Private Sub Show_Measurement(ByVal myForm As Form)
+    Private Sub Show_Measurement(ByVal myForm As Func(Of Form))
         g_isFormLoading = True
         gbln_viewHistory = False
         Me.Hide()
-        myForm.Show()
+        myForm().Show()
     End Sub
 
     Private Sub buttonDNA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonDNA.Click
-        Show_Measurement(formDNA)
+        Show_Measurement(Function() formDNA)
     End Sub
 
     Private Sub buttonMicroArray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonMicroArray.Click
-        Show_Measurement(formMicroArray)
+        Show_Measurement(Function() formMicroArray)
     End Sub
 
     Private Sub buttonLabeledProteins_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonLabeledProteins.Click
-        Show_Measurement(formLabeledProteins)
+        Show_Measurement(Function() formLabeledProteins)
     End Sub
 
     Private Sub buttonCell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCell.Click
-        Show_Measurement(formCell)
+        Show_Measurement(Function() formCell)
     End Sub
 
     Private Sub buttonProtein_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonProteinBCA.Click, buttonProteinBradford.Click, buttonProteinLowry.Click
@@ -403,7 +408,20 @@ Partial Public Class formMainMenu
             gint_ProteinType = LOWRY
             formProteinAssay.Text = "Protein Lowry Assay"
         End If
-        Show_Measurement(formProteinAssay)
+        Show_Measurement(Function() formProteinAssay)
+    End Sub
+
+    Private Sub buttonUV_VIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonUV_VIS.Click
+        Show_Measurement(Function() formUV_VIS)
+    End Sub
+
+    Private Sub buttonProA280_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonProA280.Click
+        Show_Measurement(Function() formProA280)
+    End Sub
+
+    Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
+        Me.Hide()
+        formHistoryCurves.Show()
     End Sub
 
     Private Sub buttonCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonCheck.Click
@@ -506,10 +524,6 @@ Partial Public Class formMainMenu
         bgwDataScan.CancelAsync()
         bgwGPIO.CancelAsync()
         wrapper.closeAllSpectrometers()
-    End Sub
-
-    Private Sub formMainMenu_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        End
     End Sub
 
     'Shift+E toggles engineer mode.
