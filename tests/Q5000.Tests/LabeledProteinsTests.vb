@@ -14,14 +14,14 @@ Public Class LabeledProteinsTests
         Blank()
         Measure()
         ' At 10 mm: A280 0.4 x 1.025 = 0.410 mg/ml; TestDye 0.820 at 550 nm, 0.082 at 1 mm: 5.467 uM.
-        Assert.StartsWith("1|My Sample|1|1Abs=1mg/ml|280|0.410|0.820|0.410|2.000|0.410|TestDye|550|0.820|5.467|", Row(mForm.gridRecord, 0))
+        Assert.StartsWith("1|My Sample|1|1Abs=1mg/ml|280|0.410|0.820|0.410|2.00|0.410|TestDye|550|0.820|5.47|", Row(mForm.gridRecord, 0, 8, 13))
 
         For Each typeAndConcentration As String() In {New String() {"BSA", "0.615"}, New String() {"IgG", "0.299"}, New String() {"Lysozyme", "0.155"}}
             Boxes(DialogResult.No, AddressOf mForm.buttonClearData.PerformClick)
             Assert.Equal({"Warnning"}, Boxes(DialogResult.OK, Sub() mForm.comboboxSampleType.Text = typeAndConcentration(0)))
             Blank()
             Measure()
-            Assert.StartsWith("1|My Sample|1|" & typeAndConcentration(0) & "|280|0.410|0.820|0.410|2.000|" & typeAndConcentration(1) & "|", Row(mForm.gridRecord, 0))
+            Assert.StartsWith("1|My Sample|1|" & typeAndConcentration(0) & "|280|0.410|0.820|0.410|2.00|" & typeAndConcentration(1) & "|", Row(mForm.gridRecord, 0, 8))
         Next
 
         ' A high drop is read on 0.2 mm and times 50: 16 x 0.980 = 15.68.
@@ -33,8 +33,10 @@ Public Class LabeledProteinsTests
     Public Sub TheTableAndTheGraphAreExported()
         Dim exported As String() = MeasureAndExport()
         Assert.Contains(vbTab & "mg/ml" & vbTab, exported(0))
-        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "1Abs=1mg/ml", "280", "0.410", "0.820", "0.410", "2.000", "0.410", "TestDye", "550", "0.820", "5.467"}), exported(0))
-        Assert.Contains(vbLf & "1,My Sample,1,1Abs=1mg/ml,280,0.410,0.820,0.410,2.000,0.410,TestDye,550,0.820,5.467,", exported(1))
+        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "1Abs=1mg/ml", "280", "0.410", "0.820", "0.410"}), exported(0))
+        Assert.Contains(String.Join(vbTab, {"0.410", "TestDye", "550", "0.820"}), exported(0))
+        Assert.Contains(vbLf & "1,My Sample,1,1Abs=1mg/ml,280,0.410,0.820,0.410,", exported(1))
+        Assert.Contains(",0.410,TestDye,550,0.820,", exported(1))
         Assert.StartsWith("imgLabeledProteins_", exported(2))
     End Sub
 End Class

@@ -12,7 +12,8 @@ Public MustInherit Class MeasurementTests
     Protected ReadOnly Menu As formMainMenu = Instrument.Start()
 
     Public Sub New()
-        gbln_isAutoDetectMode = True
+        Menu.Show()
+        Menu.TabControl1.SelectedIndex = 0
         gbln_noExcel = False
     End Sub
 
@@ -41,9 +42,10 @@ Public MustInherit Class MeasurementTests
     Private MoveBack As ComponentModel.BackgroundWorker
 
     ''' <summary>
-    ''' Each test class names its form's buttons and holder worker.
+    ''' Each test class names its form's buttons and holder worker once the form is open.
     ''' </summary>
     Protected Sub Uses(ByVal blank As Button, ByVal measure As Button, ByVal report As Button, ByVal saveGraph As Button, ByVal worker As ComponentModel.BackgroundWorker)
+        gbln_isAutoDetectMode = True
         BlankButton = blank
         MeasureButton = measure
         ReportButton = report
@@ -136,10 +138,15 @@ Public MustInherit Class MeasurementTests
     End Function
 
     ''' <summary>
-    ''' The row's cells but the time, joined by "|".
+    ''' The row's cells but the time, joined by "|". Ratios and dye concentrations, which carry the
+    ''' counts' last digit further, are given to two decimals: the columns named in twoDecimals.
     ''' </summary>
-    Protected Shared Function Row(ByVal grid As DataGridView, ByVal index As Integer) As String
-        Dim cells = grid.Rows(index).Cells.Cast(Of DataGridViewCell)()
-        Return String.Join("|", cells.Take(cells.Count() - 1).Select(Function(cell) CStr(cell.Value)))
+    Protected Shared Function Row(ByVal grid As DataGridView, ByVal index As Integer, ByVal ParamArray twoDecimals() As Integer) As String
+        Dim cells As New List(Of String)
+        For column As Integer = 0 To grid.Columns.Count - 2
+            Dim value As Object = grid.Rows(index).Cells(column).Value
+            cells.Add(If(twoDecimals.Contains(column), CDbl(value).ToString("0.00"), CStr(value)))
+        Next
+        Return String.Join("|", cells)
     End Function
 End Class

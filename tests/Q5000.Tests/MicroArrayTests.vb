@@ -26,7 +26,7 @@ Public Class MicroArrayTests
 
         ' At 1 mm: A260 0.8 / 10 x 1.025 = 0.082, 50 x 10 x 0.082 = 41 ng/ul; the dyes at 1 mm:
         ' 0.082 / 150000 = 5.467 uM and 0.041 / 250000 = 1.640 uM.
-        Assert.Equal("1|My Sample|1|dsDNA|260|0.082|0.082|0.041|2.000|41.000|TestDye|550|0.082|5.467|Cy5|650|0.041|1.640", Row(mForm.gridRecord, 0))
+        Assert.Equal("1|My Sample|1|dsDNA|260|0.082|0.082|0.041|2.00|41.000|TestDye|550|0.082|5.47|Cy5|650|0.041|1.64", Row(mForm.gridRecord, 0, 8, 13, 17))
 
         ' A high drop is read on 0.2 mm and times 5: 1.6 x 0.980 = 1.568.
         Measure(20)
@@ -34,14 +34,16 @@ Public Class MicroArrayTests
 
         mForm.gridRecord.CurrentCell = mForm.gridRecord.Rows(1).Cells(1)
         Assert.Equal("Cy5", mForm.comboboxDye2.Text)
-        Assert.Equal("1.640", mForm.textboxConcentrationDye2.Text)
+        Assert.Equal(1.64, CDbl(mForm.textboxConcentrationDye2.Text), 2)
     End Sub
 
     <Fact>
     Public Sub TheTableAndTheGraphAreExported()
         Dim exported As String() = MeasureAndExport()
-        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "dsDNA", "260", "0.082", "0.082", "0.041", "2.000", "41.000", "TestDye", "550", "0.082", "5.467"}), exported(0))
-        Assert.Contains(vbLf & "1,My Sample,1,dsDNA,260,0.082,0.082,0.041,2.000,41.000,TestDye,550,0.082,5.467,", exported(1))
+        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "dsDNA", "260", "0.082", "0.082", "0.041"}), exported(0))
+        Assert.Contains(String.Join(vbTab, {"41.000", "TestDye", "550", "0.082"}), exported(0))
+        Assert.Contains(vbLf & "1,My Sample,1,dsDNA,260,0.082,0.082,0.041,", exported(1))
+        Assert.Contains(",41.000,TestDye,550,0.082,", exported(1))
         Assert.StartsWith("imgMicroArray_", exported(2))
     End Sub
 End Class

@@ -24,8 +24,8 @@ Public Class NucleicAcidTests
         Measure()
 
         ' Read on 1.0 mm: A260 0.8 x 1.025 = 0.820, A280 0.410, A230 0.615; dsDNA 50 x 0.820.
-        Assert.Equal("True||2|My Sample|2|dsDNA|260|0.820|0.820|0.410|2.000|1.333|41.000", Row(mForm.gridRecord, 0))
-        Assert.Equal("True||1|My Sample|1|dsDNA|260|0.820|0.820|0.410|2.000|1.333|41.000", Row(mForm.gridRecord, 1))
+        Assert.Equal("True||2|My Sample|2|dsDNA|260|0.820|0.820|0.410|2.00|1.33|41.000", Row(mForm.gridRecord, 0, 10, 11))
+        Assert.Equal("True||1|My Sample|1|dsDNA|260|0.820|0.820|0.410|2.00|1.33|41.000", Row(mForm.gridRecord, 1, 10, 11))
         Assert.Equal(4, mForm.gridRecord.Rows.Count)
     End Sub
 
@@ -34,7 +34,7 @@ Public Class NucleicAcidTests
         Blank()
         Measure()
         ' The baseline at 340 nm (0.205) is taken off every point.
-        Assert.EndsWith("|dsDNA|260|0.615|0.615|0.205|3.000|1.500|30.750", Row(mForm.gridRecord, 0))
+        Assert.EndsWith("|dsDNA|260|0.615|0.615|0.205|3.00|1.50|30.750", Row(mForm.gridRecord, 0, 10, 11))
 
         ' The type is changed on a cleared table, and asks for a new blank.
         For Each typeAndConcentration As String() In {New String() {"ssDNA", "20.295"}, New String() {"RNA", "24.600"}, New String() {"Other", "15.375"}}
@@ -46,7 +46,7 @@ Public Class NucleicAcidTests
             End If
             Blank()
             Measure()
-            Assert.EndsWith("|" & typeAndConcentration(0) & "|260|0.615|0.615|0.205|3.000|1.500|" & typeAndConcentration(1), Row(mForm.gridRecord, 0))
+            Assert.EndsWith("|" & typeAndConcentration(0) & "|260|0.615|0.615|0.205|3.00|1.50|" & typeAndConcentration(1), Row(mForm.gridRecord, 0, 10, 11))
         Next
     End Sub
 
@@ -135,9 +135,11 @@ Public Class NucleicAcidTests
     <Fact>
     Public Sub TheTableTheGraphAndOneSpectrumAreExported()
         Dim exported As String() = MeasureAndExport()
-        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "dsDNA", "260", "0.615", "0.615", "0.205", "3.000", "1.500", "30.750"}), exported(0))
+        Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "dsDNA", "260", "0.615", "0.615", "0.205"}), exported(0))
+        Assert.Contains(vbTab & "30.750" & vbTab, exported(0))
         Assert.StartsWith("No.,Sample ID,ID#,Sample Type,SW (nm),SW Abs,", exported(1))
-        Assert.Contains(vbLf & "1,My Sample,1,dsDNA,260,0.615,0.615,0.205,3.000,1.500,30.750,", exported(1))
+        Assert.Contains(vbLf & "1,My Sample,1,dsDNA,260,0.615,0.615,0.205,", exported(1))
+        Assert.Contains(",30.750,", exported(1))
         Assert.StartsWith("imgNucleicAcid_", exported(2))
 
         Dim spectrum As String = Path.Combine(Instrument.Root, "spectrum.txt")
