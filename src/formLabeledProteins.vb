@@ -304,6 +304,8 @@ Public Class formLabeledProteins
         If bln_toClear Then
             formInitialization()
             g_listFileName.Clear()
+            ' Re-enables type editing that a measurement froze, as in formDNA.
+            comboboxSampleType.DropDownStyle = ComboBoxStyle.DropDown
             With Me.gridRecord
                 .Rows.Add()
                 .Rows.Add()

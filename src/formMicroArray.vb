@@ -338,6 +338,8 @@ Public Class formMicroArray
             ' added back.
             Me.formInitialization()
             g_listFileName.Clear()
+            ' Re-enables type editing that a measurement froze, as in formDNA.
+            comboboxSampleType.DropDownStyle = ComboBoxStyle.DropDown
             With gridRecord
                 .Rows.Add()
                 .Rows.Add()

@@ -18,6 +18,7 @@ Public Class LabeledProteinsTests
 
         For Each typeAndConcentration As String() In {New String() {"BSA", "0.615"}, New String() {"IgG", "0.299"}, New String() {"Lysozyme", "0.155"}}
             Boxes(DialogResult.No, AddressOf mForm.buttonClearData.PerformClick)
+            Assert.Equal(ComboBoxStyle.DropDown, mForm.comboboxSampleType.DropDownStyle)
             Assert.Equal({"Warnning"}, Boxes(DialogResult.OK, Sub() mForm.comboboxSampleType.Text = typeAndConcentration(0)))
             Blank()
             Measure()
