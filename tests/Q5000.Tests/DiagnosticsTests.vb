@@ -77,6 +77,7 @@ Public Class DiagnosticsTests
         Finally
             g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0
             diagnostics.Dispose()
+            Instrument.PutSample("")
         End Try
     End Sub
 
@@ -130,6 +131,7 @@ Public Class DiagnosticsTests
             g_detectorConnected.valueAdjustment10mm = 1.025F
             g_detectorConnected.valueAdjustment02mm = 0.98F
             diagnostics.Dispose()
+            Instrument.PutSample("")
             Engineer_Mode(False)
         End Try
     End Sub
