@@ -44,8 +44,6 @@ Public Module Instrument
             wrapper.getFeatureControllerIrradianceCalibrationFactor(0).setIrradianceCalibrationFactors(gdbl_memoryUSB)
             gstr_modelName = "Galtadex"
             gstr_modelNumber = "Q5000"
-            gbln_isEngineerMode = False
-            gint_operatingMode = CUSTOMER_MODE
             gsng_calculatedCCE_10mm = 1
             gsng_calculatedCCE_02mm = 1
             gstr_diagnosticType = gn_Diagnostic
