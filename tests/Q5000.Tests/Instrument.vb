@@ -50,6 +50,11 @@ Public Module Instrument
             g_isFormLoading = True
             gbln_viewHistory = False
             g_listFileName.Clear()
+            gint_regressionPoints = 0
+            Array.Clear(gdbl_regression_Concentration, 0, gdbl_regression_Concentration.Length)
+            Array.Clear(gdbl_regression_OpticalDensity, 0, gdbl_regression_OpticalDensity.Length)
+            Array.Clear(gint_regression_availableOD, 0, gint_regression_availableOD.Length)
+            gbln_isStandard = True
             PutSample("")
             Return mMenu
         End If
