@@ -32,6 +32,7 @@ Public Module Instrument
     Private mConfiguration As SystemConfiguration
     Private mSystemInfo As SystemConfig
     Private mDyes() As FluorescentDye
+    Private mAnswers As New List(Of Timer)
 
     Public Function Start() As formMainMenu
         If mMenu IsNot Nothing Then
@@ -50,6 +51,12 @@ Public Module Instrument
             g_isFormLoading = True
             gbln_viewHistory = False
             g_listFileName.Clear()
+            'An answer an earlier test left waiting must not answer this test's windows.
+            For Each pending As Timer In mAnswers
+                pending.Stop()
+            Next
+            mAnswers.Clear()
+            g_password.CCEPassword = gn_passwordService
             gint_regressionPoints = 0
             Array.Clear(gdbl_regression_Concentration, 0, gdbl_regression_Concentration.Length)
             Array.Clear(gdbl_regression_OpticalDensity, 0, gdbl_regression_OpticalDensity.Length)
@@ -121,6 +128,7 @@ Public Module Instrument
     ''' </summary>
     Public Sub Answer(ByVal typeName As String, ByVal handler As Action(Of Form))
         Dim timer As New Timer With {.Interval = 50}
+        mAnswers.Add(timer)
         AddHandler timer.Tick, Sub()
                                    For Each openForm As Form In Application.OpenForms
                                        If openForm.GetType().Name = typeName AndAlso openForm.Visible Then
