@@ -285,7 +285,8 @@ Public Class formHistoryCurves
         ' back.
         If sPath.Contains("(Current)") Then sPath = sPath.Replace(" (Current)", "")
         sPath = gstr_archiveFolder_Data & "\" & sPath & "\"
-        For Each sFile As String In My.Computer.FileSystem.GetFiles(sPath)
+        ' Taken in name order (the timestamp), so that inserting each at the top lists the newest first.
+        For Each sFile As String In My.Computer.FileSystem.GetFiles(sPath).OrderBy(Function(name) name, StringComparer.Ordinal)
             sDate = Path.GetExtension(sFile)
             If sDate = m_extension Then
                 'read all of the file, check if the date of the file is within the range of date time from

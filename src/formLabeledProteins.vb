@@ -175,6 +175,9 @@ Public Class formLabeledProteins
                     indexDye2 = comboboxDye2.SelectedIndex
                     textboxWaveDye2.Text = g_strDye(comboboxDye2.SelectedIndex).wave
                     nameDye2 = g_strDye(comboboxDye2.SelectedIndex).name
+                Else
+                    ' A refused Dye 2 goes back to "None", not to Dye 1's dye.
+                    indexDye2 = iRow
                 End If
                 iRow = -1
             End If

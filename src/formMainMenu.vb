@@ -523,6 +523,9 @@ Partial Public Class formMainMenu
         tmrInitialization.Stop()
         bgwDataScan.CancelAsync()
         bgwGPIO.CancelAsync()
+    End Sub
+
+    Private Sub formMainMenu_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         wrapper.closeAllSpectrometers()
     End Sub
 

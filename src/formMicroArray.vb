@@ -193,6 +193,9 @@ Public Class formMicroArray
                     indexDye2 = comboboxDye2.SelectedIndex
                     textboxWaveDye2.Text = g_strDye(comboboxDye2.SelectedIndex).wave
                     nameDye2 = g_strDye(comboboxDye2.SelectedIndex).name
+                Else
+                    ' A refused Dye 2 goes back to "None", not to Dye 1's dye.
+                    indexDye2 = i
                 End If
                 i = -1    '' jump out of loop
             End If

@@ -48,6 +48,7 @@ Public Class CCoWrapper
     Private ReadOnly mSampleFile As String
     Private ReadOnly mMemoryFile As String
 
+    Private mOpen As Boolean = False
     Private mIntegrationTime As Integer = MinimumIntegrationTime
     Private mStrobeEnabled As Boolean = False
     Private mBoxcarWidth As Integer = 0
@@ -86,10 +87,12 @@ Public Class CCoWrapper
 #Region "Spectrometer"
 
     Public Function openAllSpectrometers() As Integer
+        mOpen = True
         Return 1
     End Function
 
     Public Sub closeAllSpectrometers()
+        mOpen = False
     End Sub
 
     Public Function getName(ByVal index As Integer) As String
@@ -180,6 +183,9 @@ Public Class CCoWrapper
     ''' </summary>
     Public Function getSpectrum(ByVal index As Integer) As Double()
         CheckIndex(index)
+        If Not mOpen Then
+            Throw New InvalidOperationException("The spectrometer is closed.")
+        End If
         Dim sample As PedestalSample = PedestalSample.Load(mSampleFile)
         Dim counts(PixelCount - 1) As Double
 

@@ -53,6 +53,20 @@ Public Class HistoryDataTests
     End Sub
 
     <Fact>
+    Public Sub TheNewestCurveIsListedFirst()
+        Dim folder As String = Path.Combine(gstr_archiveFolder_Data, "TEST02")
+        Directory.CreateDirectory(folder)
+        For Each day As String In New String() {"03", "11", "07", "01", "09", "05"}
+            File.WriteAllText(Path.Combine(folder, "202402" & day & "1200005.dna"), "")
+        Next
+        Dim history As formHistoryCurves = Open()
+        history.cboApplications.SelectedItem = "Nucleic Acid"
+        history.cboUSB_List.SelectedItem = "TEST02"
+
+        Assert.Equal({"11", "09", "07", "05", "03", "01"}, history.gridList_FileNames.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(1).Value).Substring(0, 2)))
+    End Sub
+
+    <Fact>
     Public Sub OpenShowsTheChosenCurvesWithTheirValues()
         UVVisTests.Measure("1 mm").Dispose()
         Dim history As formHistoryCurves = Open()

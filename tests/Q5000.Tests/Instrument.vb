@@ -37,6 +37,7 @@ Public Module Instrument
     Public Function Start() As formMainMenu
         If mMenu IsNot Nothing Then
             'Each test starts from the instrument as it started: what an earlier test changed goes back.
+            wrapper.openAllSpectrometers()
             g_detectorConnected = mInstrument
             g_systemConfiguration = mConfiguration
             g_MySystemInfo = mSystemInfo

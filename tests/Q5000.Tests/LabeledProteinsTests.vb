@@ -40,4 +40,10 @@ Public Class LabeledProteinsTests
         Assert.Contains(",0.410,TestDye,550,0.820,", exported(1))
         Assert.StartsWith("imgLabeledProteins_", exported(2))
     End Sub
+
+    <Fact>
+    Public Sub Dye1sDyeIsRefusedAsDye2()
+        mForm.comboboxDye2.SelectedIndex = mForm.comboboxDye1.SelectedIndex
+        Assert.Equal("None", mForm.comboboxDye2.Text)
+    End Sub
 End Class

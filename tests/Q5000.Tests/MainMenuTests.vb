@@ -88,4 +88,47 @@ Public Class MainMenuTests
         Assert.Equal(CUSTOMER_MODE, gint_operatingMode)
         Assert.False(menu.btnSystemConfig.Visible)
     End Sub
+
+    <Fact>
+    Public Sub TheSpectrometerIsReleasedWhenTheMenuGoes()
+        Instrument.Start()
+        Dim menu As New formMainMenu
+        menu.Dispose()
+        Assert.Throws(Of InvalidOperationException)(Function() wrapper.getSpectrum(0))
+    End Sub
+
+    ''' <summary>
+    ''' Saves the password given and reads the settings back, as the program does at its exit and its next
+    ''' start. It runs in a domain of its own, so that, as in the program, the settings lie over the
+    ''' program's app.config (this assembly's configuration) and not over the test runner's.
+    ''' </summary>
+    Public Shared Sub Main(ByVal args() As String)
+        Q5000.My.MySettings.Default.CCEPassword = args(0)
+        Q5000.My.MySettings.Default.Save()
+        Q5000.My.MySettings.Default.Reload()
+        AppDomain.CurrentDomain.SetData("CCEPassword", Q5000.My.MySettings.Default.CCEPassword)
+    End Sub
+
+    <Fact>
+    Public Sub AChangedPasswordIsKeptForTheNextStart()
+        Dim menu As formMainMenu = Instrument.Start()
+        Instrument.Answer("dlgPassword", Sub(current As dlgPassword)
+                                             current.txtPassword.Text = gn_passwordService
+                                             current.OK_Button.PerformClick()
+                                             Instrument.Answer("dlgPassword", Sub(changed As dlgPassword)
+                                                                                  changed.txtPassword.Text = "newpw42"
+                                                                                  changed.OK_Button.PerformClick()
+                                                                                  Instrument.Answer("MessageBoxForm", Sub(box) box.Close())
+                                                                              End Sub)
+                                         End Sub)
+        menu.TabControl1.SelectedIndex = 1
+        menu.buttonChangePassword.PerformClick()
+
+        Dim program As String = GetType(MainMenuTests).Assembly.Location
+        Dim setup As New AppDomainSetup With {.ApplicationBase = IO.Path.GetDirectoryName(program), .ConfigurationFile = program & ".config"}
+        Dim nextStart As AppDomain = AppDomain.CreateDomain("next start", Nothing, setup)
+        nextStart.ExecuteAssembly(program, {Q5000.My.MySettings.Default.CCEPassword})
+        Assert.Equal("newpw42", nextStart.GetData("CCEPassword"))
+        AppDomain.Unload(nextStart)
+    End Sub
 End Class

@@ -46,4 +46,10 @@ Public Class MicroArrayTests
         Assert.Contains(",41.000,TestDye,550,0.082,", exported(1))
         Assert.StartsWith("imgMicroArray_", exported(2))
     End Sub
+
+    <Fact>
+    Public Sub Dye1sDyeIsRefusedAsDye2()
+        mForm.comboboxDye2.SelectedIndex = mForm.comboboxDye1.SelectedIndex
+        Assert.Equal("None", mForm.comboboxDye2.Text)
+    End Sub
 End Class
