@@ -79,7 +79,7 @@ Public Class formHistoryCurves
         gbln_viewHistory = True
         g_isFormLoading = True
         ' Rows are inserted at the top in List_Curves, so walking from the bottom adds the paths
-        ' in the order the folder listed them. g_listFileName is appended to and not cleared here.
+        ' oldest first. g_listFileName is appended to and not cleared here.
         For iCount As Integer = gridList_FileNames.Rows.Count - 1 To 0 Step -1
             If gridList_FileNames.Rows(iCount).Cells(0).Value = True Then
                 g_listFileName.Add(gridList_FileNames.Rows(iCount).Cells(2).Value)

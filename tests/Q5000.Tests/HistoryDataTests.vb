@@ -90,7 +90,7 @@ Public Class HistoryDataTests
         Assert.Empty(g_listFileName)
     End Sub
 
-    <Fact(Skip:="Depends on the order of the test classes: after ProteinAssayTests the assay form keeps their samples (open fault, see the closing note)")>
+    <Fact>
     Public Sub ProteinAssaySamplesAreArchivedAndOpenAgain()
         Dim menu As formMainMenu = Instrument.Start()
         menu.TabControl1.SelectedIndex = 0
@@ -115,7 +115,9 @@ Public Class HistoryDataTests
 
         Dim history As formHistoryCurves = Open()
         history.cboApplications.SelectedItem = "Protein BCA"
-        OpenAll(history)
+        'Earlier tests may have archived BCA samples too: the newest, on top, is this one.
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(history.gridList_FileNames, New Object() {New DataGridViewCellEventArgs(0, 0)})
+        history.btnOpen.PerformClick()
 
         assay = Q5000.My.MyProject.Forms.formProteinAssay
         Assert.Equal("Protein BCA Assay", assay.Text)
