@@ -12,6 +12,15 @@ Public Class dlgConfiguration
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
+        Dim sngCheck As Single
+        If Not (Single.TryParse(txtTarget10mm.Text, sngCheck) AndAlso Single.TryParse(txtTarget02mm.Text, sngCheck) _
+                AndAlso Single.TryParse(txtAccurancy10mm.Text, sngCheck) AndAlso Single.TryParse(txtAccurancy02mm.Text, sngCheck) _
+                AndAlso Single.TryParse(txtStandardDeviation10mm.Text, sngCheck) AndAlso Single.TryParse(txtStandardDeviation02mm.Text, sngCheck)) Then
+            MessageBox.Show("Please enter a numeric value in every box.", gstr_modelNumber, _
+                            MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
         With g_MySystemInfo
             .Company.Name = txtCompanyName.Text
             .Company.Address = txtAddress.Text
@@ -23,7 +32,7 @@ Public Class dlgConfiguration
             .CalibrationPrefix = txtCalibration.Text
             .DiagnosticPrefix = txtDiagnostic.Text
             .Location = txtArchiveLocation.Text
-            ' An empty or non-numeric box makes CType throw here, before the file is written.
+            ' Every numeric box was checked above, so CType does not throw here.
             .SpecValue.Target10mm = CType(txtTarget10mm.Text, Single)
             .SpecValue.Target02mm = CType(txtTarget02mm.Text, Single)
             .SpecValue.AbsAccurancy10mm = CType(txtAccurancy10mm.Text, Single)
@@ -42,14 +51,14 @@ Public Class dlgConfiguration
             FileOpen(filNumber, mstr_filePath, OpenMode.Binary, OpenAccess.Write, OpenShare.LockRead)
             FilePut(filNumber, g_MySystemInfo)
 
-            ' close file
-            FileClose()
-
         Catch ex As Exception
             Dim strMsg As String
             strMsg = "Require Administrator for running the program!"
             MessageBox.Show(strMsg, gstr_modelNumber, _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            ' close file
+            FileClose()
         End Try
 
         ' The dialog closes whether or not the save succeeded.
