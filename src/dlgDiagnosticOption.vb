@@ -29,15 +29,18 @@ Public Class dlgDiagnosticOption
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Dim cce02 As Single, cce10 As Single, target10 As Single
+        If Not Single.TryParse(txtTarget10mm.Text, target10) Then Return
+        If optDiagnostic.Checked AndAlso (Not Single.TryParse(txtCCE_Diagnostic02mm.Text, cce02) OrElse Not Single.TryParse(txtCCE_Diagnostic10mm.Text, cce10)) Then Return
         If optDiagnostic.Checked Then
             gstr_diagnosticType = "Diagnostic"
-            ' CSng throws on non-numeric text, after the type above is already set.
-            gsng_calculatedCCE_02mm = CSng(txtCCE_Diagnostic02mm.Text)
-            gsng_calculatedCCE_10mm = CSng(txtCCE_Diagnostic10mm.Text)
+            ' The values were parsed above, before the type is set.
+            gsng_calculatedCCE_02mm = cce02
+            gsng_calculatedCCE_10mm = cce10
         ElseIf optCalibration.Checked Then
             gstr_diagnosticType = "Calibration"
         End If
-        gsng_newTarget10mm = CSng(txtTarget10mm.Text)
+        gsng_newTarget10mm = target10
         ' The 0.2 mm target is always one fifth of the 1.0 mm target, e.g. 0.6740 / 5 = 0.1348.
         ' Text in txtTarget02mm is ignored.
         gsng_newTarget02mm = gsng_newTarget10mm / 5
@@ -52,12 +55,14 @@ Public Class dlgDiagnosticOption
     End Sub
 
     Private Sub buttoneApplyCCE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttoneApplyCCE.Click
+        Dim cce02 As Single, cce10 As Single
+        If Not Single.TryParse(txtCCE_Diagnostic02mm.Text, cce02) OrElse Not Single.TryParse(txtCCE_Diagnostic10mm.Text, cce10) Then Return
         txtCCE_Current02mm.Text = txtCCE_Diagnostic02mm.Text
         txtCCE_Current10mm.Text = txtCCE_Diagnostic10mm.Text
         Me.Refresh()
         ' Takes effect on the detector at once. Cancel does not undo it.
-        g_detectorConnected.valueAdjustment02mm = CSng(txtCCE_Diagnostic02mm.Text)
-        g_detectorConnected.valueAdjustment10mm = CSng(txtCCE_Diagnostic10mm.Text)
+        g_detectorConnected.valueAdjustment02mm = cce02
+        g_detectorConnected.valueAdjustment10mm = cce10
 
     End Sub
 End Class
