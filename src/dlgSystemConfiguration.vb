@@ -37,6 +37,8 @@ Public Class dlgSystemConfiguration
                 sng_integrationTime = g_systemConfiguration.continuousStrobeDelay
                 ' The new strobe delay is sent to spectrometer 0 only after a successful save.
                 wrapper.getFeatureControllerContinuousStrobe(0).setContinuousStrobeDelay(sng_integrationTime)
+            Else
+                mbln_isClose = False
             End If
             dlgMessageBoard.lblMessage2.Visible = False
             dlgMessageBoard.Close()
@@ -367,6 +369,7 @@ Public Class dlgSystemConfiguration
             Return True
 
         Catch ex As Exception
+            MessageBox.Show("The configuration data could not be saved. -- " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
         End Try
@@ -472,7 +475,8 @@ Public Class dlgSystemConfiguration
                 Return
             End If
 
-            mbln_isClose = IsPresent(Me.txtStrobeDelay, CStr(Me.txtStrobeDelay.Tag))
+            strName = CStr(Me.txtStrobeDelay.Tag)
+            mbln_isClose = IsPresent(Me.txtStrobeDelay, strName)
             If Not mbln_isClose Then Return
             If System.Convert.ToInt32(Me.txtStrobeDelay.Text) = 0 Then
                 strMessage = Me.txtStrobeDelay.Tag & " can not be 0."
@@ -918,7 +922,11 @@ Public Class dlgSystemConfiguration
         End If
 
         Me.txtControlVersion.Text = CStr(101)
-        Me.txtTarget_1.Text = CStr(0.674)
+        If Me.cboModelNumber.Text.Contains("+") Then
+            Me.txtTarget_1.Text = CStr(0.636)
+        Else
+            Me.txtTarget_1.Text = CStr(0.674)
+        End If
 
     End Sub
 
