@@ -429,6 +429,11 @@ Public Class formCell
             objXls = Nothing
 
         Catch ex
+            If objXls IsNot Nothing Then
+                objXls.DisplayAlerts = False
+                objXls.Quit()
+                objXls = Nothing
+            End If
             strExceptionMessage = "Error was occured when export data to Excel." & vbCr
             strExceptionMessage += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
             strExceptionMessage += vbCrLf
@@ -589,7 +594,9 @@ ExcelExitPoint:
         ' screen (10, 300).
         e.Graphics.TranslateTransform(8, 100)
         e.Graphics.RotateTransform(270)
-        e.Graphics.DrawString("1mm Absorbance", New Font("Serif", 8, FontStyle.Regular), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 8, FontStyle.Regular)
+            e.Graphics.DrawString("1mm Absorbance", labelFont, Brushes.Black, -200, 2)
+        End Using
         CrossIndication(e.Graphics, nmcWave.Value, nmcMaxAbsorbance.Value, "", 0)
     End Sub
 #End Region
@@ -662,9 +669,13 @@ ExcelExitPoint:
         Dim myCurveInfo As CurveInfo = g_curveDictionary.Item(curveID)
         gdbl_myCurveArray = myCurveInfo.data_1
         gf_drawCurve_Absorbance(tempGraphics, float_maxAbsorbance, myPen1, 30)
+        Dim oldChart As Image = gimg_bgImage_Chart
         gimg_bgImage_Chart = tempImage
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
+        If oldChart IsNot Nothing AndAlso oldChart IsNot tempImage Then oldChart.Dispose()
+        tempGraphics.Dispose()
+        myPen1.Dispose()
     End Sub
     Private Sub Update_Displaying(ByVal curveID As Integer)
         LOG(Now(), "Update_Displaying()")
@@ -709,10 +720,13 @@ ExcelExitPoint:
         Dim tempGraphics As Graphics = Graphics.FromImage(tempImage)
         ' The axes are drawn only once the wavelength window has been set.
         If g_MyWindow.MinWave <> 0 Then gf_BGW_Absorbance(tempGraphics, nmcMaxAbsorbance.Value, False)
+        tempGraphics.Dispose()
 
+        Dim oldBlank As Image = gimg_bgImage_Blank
         gimg_bgImage_Blank = tempImage
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot tempImage Then oldBlank.Dispose()
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

@@ -60,6 +60,11 @@ Public Class Application
     End Property
 
     ''' <summary>
+    ''' Whether Excel would ask before it closes a changed workbook; Quit never asks here.
+    ''' </summary>
+    Public Property DisplayAlerts As Boolean = True
+
+    ''' <summary>
     ''' Closes every workbook without saving it.
     ''' </summary>
     Public Sub Quit()
