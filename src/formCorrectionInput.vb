@@ -4,9 +4,10 @@ Public Class formCorrectionInput
             Dim msg As String
             Dim ret As String
 
-            ' Only the first entries are length-checked; the equality check below then forces the
-            ' confirmation entries to the same length.
-            If Len(textboxRatio1.Text) <> 8 Or Len(textboxTime1.Text) <> 10 Then
+            ' Only the first entries are checked for length and digits; the equality check below
+            ' then holds the confirmation entries to the same.
+            If Len(textboxRatio1.Text) <> 8 Or Len(textboxTime1.Text) <> 10 _
+                Or Not (textboxRatio1.Text Like "########") Or Not (textboxTime1.Text Like "##########") Then
                 msg = "The values entered are incorrect.  "
                 msg = msg & "Please check your record and then try again."
 

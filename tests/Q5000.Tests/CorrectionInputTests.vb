@@ -69,6 +69,8 @@ Public Class CorrectionInputTests
         Assert.Equal("", form.textboxRatio1.Text & form.textboxRatio2.Text & form.textboxTime1.Text)
         Enter(form, "20500500", "20500500", "050001000", DialogResult.OK)
         Assert.Equal("", form.textboxRatio1.Text)
+        Enter(form, "2050050O", "2050050O", "0500010000", DialogResult.Yes)
+        Assert.Equal("", form.textboxRatio1.Text)
         Enter(form, "20500500", "20500501", "0500010000", DialogResult.OK)
         Assert.Equal("20500501", form.textboxRatio2.Text)
         Enter(form, "20500500", "20500500", "0500010000", DialogResult.No)
