@@ -179,7 +179,7 @@ Public Class formDNA
             ' History files load in list order and each is inserted at the top, so the last file
             ' ends in row 0 with the highest curve number.
             For i As Integer = 0 To g_listFileName.Count - 1
-                If gf_CurveData_Retrieve(i + 1, g_listFileName(i)) Then
+                If gf_CurveData_Retrieve(mint_Records + 1, g_listFileName(i)) Then
                     mint_Records += 1
                     g_numberOfPixels = g_curveInfo.dataSize
                     gridRecord.Rows.Insert(0)
@@ -939,7 +939,9 @@ Public Class formDNA
         ' and the label reads bottom to top.
         e.Graphics.TranslateTransform(8, 100)
         e.Graphics.RotateTransform(270)
-        e.Graphics.DrawString("10mm Absorbance", New Font("Serif", 8, FontStyle.Regular), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 8, FontStyle.Regular)
+            e.Graphics.DrawString("10mm Absorbance", labelFont, Brushes.Black, -200, 2)
+        End Using
         CrossIndication(e.Graphics, CInt(nmcWave.Value), CType(nmcMaxAbsorbance.Value, Single), "", 0)
     End Sub
 #End Region
@@ -1100,9 +1102,13 @@ Public Class formDNA
             gf_drawCurve_Absorbance(g, absorbanceMaxValue, myPen, 30)
         End If
 
+        Dim oldChart As Image = gimg_bgImage_Chart
         gimg_bgImage_Chart = bgwFile
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
+        g.Dispose()
+        myPen.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot bgwFile AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
     ''' <summary>
     ''' Fills row 0 from curve curveID, so the caller must insert the new row at index 0 first.
@@ -1189,10 +1195,13 @@ Public Class formDNA
             gf_BGW_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), False)
         End If
 
+        Dim oldBlank As Image = gimg_bgImage_Blank
         gimg_bgImage_Blank = bgwFile
 
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
+        g.Dispose()
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot bgwFile Then oldBlank.Dispose()
     End Sub
 
     Private Sub tmrBlank_TimeOut_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrBlank_TimeOut.Tick

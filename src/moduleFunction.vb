@@ -2729,8 +2729,9 @@ ErrorHandler:
 
         End Try
 
-        ' Dictionary.Add throws if key is already present.
-        g_curveDictionary.Add(key, g_curveInfo)
+        ' Only a curve that was read is added, so a failed file leaves its key free. Dictionary.Add
+        ' throws if key is already present.
+        If gf_CurveData_Retrieve Then g_curveDictionary.Add(key, g_curveInfo)
 
     End Function
 

@@ -67,6 +67,31 @@ Public Class HistoryDataTests
     End Sub
 
     <Fact>
+    Public Sub AFileThatCannotBeReadIsLeftOut()
+        Instrument.Start()
+        Dim folder As String = Path.Combine(gstr_archiveFolder_Data, "TEST03")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "202403011200005.dna"), "x")
+        For Each name As String In New String() {"Older", "Newer"}
+            Dim curve As New CurveInfo With {.sampleName = name, .sampleType = "dsDNA", .dataSize = g_numberOfPixels,
+                                             .data_1 = New Double(g_numberOfPixels - 1) {}, .data_2 = New Double(g_numberOfPixels - 1) {}}
+            Dim file As Integer = FreeFile()
+            FileOpen(file, Path.Combine(folder, "2024030112" & If(name = "Older", "1", "2") & "0005.dna"), OpenMode.Binary)
+            FilePut(file, curve)
+            FileClose(file)
+        Next
+        Dim history As formHistoryCurves = Open()
+        history.cboApplications.SelectedItem = "Nucleic Acid"
+        history.cboUSB_List.SelectedItem = "TEST03"
+        Instrument.Answer("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.OK)
+
+        OpenAll(history)
+
+        Dim form As formDNA = Q5000.My.MyProject.Forms.formDNA
+        Assert.Equal({"Newer", "Older"}, {form.gridRecord.Rows(0).Cells(3).Value, form.gridRecord.Rows(1).Cells(3).Value})
+    End Sub
+
+    <Fact>
     Public Sub OpenShowsTheChosenCurvesWithTheirValues()
         UVVisTests.Measure("1 mm").Dispose()
         Dim history As formHistoryCurves = Open()
