@@ -195,6 +195,7 @@ Public Class formDiagnosticReport
         oldBmp = New Bitmap(Me.pic10mm.Width, Me.pic10mm.Height)
         g = Graphics.FromImage(oldBmp)
         gf_BGW_Variation(g, targetVariation)
+        g.Dispose()
 
         ' bmp starts as the same Bitmap object as oldBmp. If gf_showVariation draws into the
         ' bitmap it is passed, both pictures show both series.
@@ -310,7 +311,9 @@ Public Class formDiagnosticReport
         If gbln_isEngineerMode Then
             sPath = gf_fileOpen("Png|*.png|Jpeg (*.jpg)|*.jpg", g_MySystemInfo.Location)
             If (sPath <> "") Then
-                picSignature.Image = Image.FromFile(sPath)
+                Using signatureImage As Image = Image.FromFile(sPath)
+                    picSignature.Image = New Bitmap(signatureImage)
+                End Using
             End If
         Else
             txtProductSN.Visible = gbln_isEngineerMode
@@ -376,7 +379,7 @@ Public Class formDiagnosticReport
             Exit Sub
         End If
 
-        ' Only the label changes here. The printed date is read from g_myReportData.testingDate.
+        ' Only the label changes here. In engineer mode the printed date is read from txtTestDate.
         lblTestDate.Text = txtTestDate.Text
     End Sub
 
@@ -427,6 +430,7 @@ Public Class formDiagnosticReport
         Dim secondDrawLine_X As Object
 
         drawText = "Product Information"
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Bold)
 
         xpos = ev.MarginBounds.Left
@@ -436,6 +440,7 @@ Public Class formDiagnosticReport
         ev.Graphics.DrawString(drawText, myFont, Brushes.Black, xpos, yPos, New StringFormat())
 
         height = yPos
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Regular)
 
 
@@ -453,6 +458,7 @@ Public Class formDiagnosticReport
             End If
             '----------------------------------------
             drawText = gridProductInfo.Rows(nRow).Cells(1).Value
+            myFont.Dispose()
             myFont = New Font("Arial", 12)
 
             xpos = ev.MarginBounds.Width / 2
@@ -471,6 +477,7 @@ Public Class formDiagnosticReport
         ev.Graphics.DrawLine(Pens.Black, xpos - 2, height, xpos - 2, yPos + 20)
 
         drawText = "Measurement Variation (1.0 mm)"
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Bold)
 
         xpos = ev.MarginBounds.Left
@@ -491,6 +498,7 @@ Public Class formDiagnosticReport
         'i.e vertical scanle
         Dim titleXCoord As Object = yPos + myFont.GetHeight(ev.Graphics) + 10
 
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Regular)
 
         ' The labels run 0.1, 0.05, 0.00, -0.05, -0.1 from top to bottom. The padding loops only
@@ -603,6 +611,7 @@ Public Class formDiagnosticReport
         Next
 
         drawText = "Diagnostic Summary"
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Bold)
 
         xpos = ev.MarginBounds.Left
@@ -628,6 +637,7 @@ Public Class formDiagnosticReport
         xpos = ev.MarginBounds.Left + 475
         ev.Graphics.DrawString(drawText, myFont, Brushes.Black, xpos, yPos, New StringFormat())
 
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Regular)
 
         For nRow = 0 To gridDiagnosticSummary.RowCount - 1
@@ -641,6 +651,7 @@ Public Class formDiagnosticReport
 
 
             drawText = gridDiagnosticSummary.Rows(nRow).Cells(1).Value
+            myFont.Dispose()
             myFont = New Font("Arial", 12)
 
             xpos = ev.MarginBounds.Left + 300
@@ -648,6 +659,7 @@ Public Class formDiagnosticReport
             ev.Graphics.DrawString(drawText, myFont, Brushes.Black, xpos, yPos, New StringFormat())
 
             drawText = gridDiagnosticSummary.Rows(nRow).Cells(2).Value
+            myFont.Dispose()
             myFont = New Font("Arial", 12)
 
             xpos = ev.MarginBounds.Left + 475
@@ -667,6 +679,7 @@ Public Class formDiagnosticReport
         ev.Graphics.DrawLine(Pens.Black, ev.MarginBounds.Left + 475 - 2, height, ev.MarginBounds.Left + 475 - 2, yPos + 20)
 
 
+        myFont.Dispose()
         myFont = New Font("Arial", 12, System.Drawing.FontStyle.Bold)
 
         xpos = ev.MarginBounds.Left
@@ -677,6 +690,9 @@ Public Class formDiagnosticReport
 
         xpos = ev.MarginBounds.Left + 150
         drawText = g_myReportData.testingDate.ToString
+        If gbln_isEngineerMode Then
+            drawText = txtTestDate.Text
+        End If
         ev.Graphics.DrawString(drawText, myFont, Brushes.Black, xpos, yPos, New StringFormat())
 
         xpos = ev.MarginBounds.Left
@@ -704,9 +720,11 @@ Public Class formDiagnosticReport
             ' The signature line is 300 long, starts 300 right of the margin, and sits 20 below
             ' the name.
             ev.Graphics.DrawLine(myPen, ev.MarginBounds.Left + 300, yPos + 20, ev.MarginBounds.Left + 300 + 300, yPos + 20)
+            myPen.Dispose()
 
         End If
 
+        myFont.Dispose()
 
     End Sub
 
