@@ -250,6 +250,11 @@ Public Class formDiagnostics
         myPen.Width = 1
         myPen.LineJoin = Drawing2D.LineJoin.Round
 
+        Dim oldLayout As Bitmap = BitmapImage_Layout_Chart
+        Dim oldCurve As Bitmap = BitmapImage_Curve_Chart
+        If bgGraphic_Layout_Chart IsNot Nothing Then bgGraphic_Layout_Chart.Dispose()
+        If bgGraphic_Curve_Chart IsNot Nothing Then bgGraphic_Curve_Chart.Dispose()
+
         BitmapImage_Layout_Chart = New Bitmap(pictureChart.Width, pictureChart.Height)
         bgGraphic_Layout_Chart = Graphics.FromImage(BitmapImage_Layout_Chart)
 
@@ -285,6 +290,9 @@ Public Class formDiagnostics
         End If
 
         pictureChart.Image = BitmapImage_Curve_Chart
+        If oldCurve IsNot Nothing AndAlso oldCurve IsNot oldLayout Then oldCurve.Dispose()
+        If oldLayout IsNot Nothing Then oldLayout.Dispose()
+        myPen.Dispose()
 
         ' From here the layout and curve fields share one bitmap. Prepare_Spectrum_Curve later
         ' stores its own copy in BitmapImage_Curve_Chart, so the layout image keeps the axes and
@@ -578,7 +586,7 @@ Public Class formDiagnostics
         If gbln_noExcel Then
 
             'Generate the file name.
-            sg_ReportName = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddhhmmss") + (".txt")
+            sg_ReportName = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddHHmmss") + (".txt")
 
             'Create a file by StreamWriter.
             Dim sw As New System.IO.StreamWriter(sg_ReportName)
@@ -587,7 +595,7 @@ Public Class formDiagnostics
                 Dim strData As String = ""
                 For j = 0 To intColumns - 1
                     ' Every line ends with a comma, including after the last column.
-                    strData = strData + gstr_dataForExport(i, j).ToString + ","
+                    strData = strData + Convert.ToString(gstr_dataForExport(i, j)) + ","
                 Next j
                 sw.WriteLine(strData)
             Next i
@@ -793,6 +801,8 @@ Public Class formDiagnostics
 
         'Keep the Curve Of Data Chart.
         BitmapImage_Curve_Chart = bmpCurve
+        grpCurve.Dispose()
+        myPen.Dispose()
 
     End Sub
 
@@ -1090,6 +1100,7 @@ Public Class formDiagnostics
             Dim index As Integer
 
             'Get The Record ID.
+            If gridRecord.SelectedRows.Count = 0 Then Exit Sub
             index_Record = gridRecord.SelectedRows(0).Index
             index = CInt(gridRecord.Rows(index_Record).Cells(0).Value)
 
@@ -1572,6 +1583,8 @@ Public Class formDiagnostics
 
         avg10mm350 = mdbl_350absorbance10mm(0) / mint_Records
         avg02mm350 = mdbl_350absorbance02mm(0) / mint_Records
+        msng_Total10mm = mdbl_350absorbance10mm(0)
+        msng_Total02mm = mdbl_350absorbance02mm(0)
 
         'Find the max and min value.
         For i As Integer = 1 To mint_Records
@@ -1589,6 +1602,8 @@ Public Class formDiagnostics
         'Standard Deviation.
         SumStd10 = Math.Sqrt(SumStd10 / mint_Records)
         SumStd02 = Math.Sqrt(SumStd02 / mint_Records)
+        msng_standardDeviation10mm = SumStd10
+        msng_standardDeviation02mm = SumStd02
 
         'Calculate the Error Value.
         If (msng_Target02mm <> 0) Then
@@ -1869,8 +1884,8 @@ Public Class formDiagnostics
         objSheet.Cells(6, 3) = g_detectorConnected.lightIntegrationTime850
 
         objSheet.Cells(7, 1) = "Target"
-        objSheet.Cells(7, 2) = g_detectorConnected.valueAdjustment10mm
-        objSheet.Cells(7, 3) = g_detectorConnected.valueAdjustment02mm
+        objSheet.Cells(7, 2) = msng_Target10mm
+        objSheet.Cells(7, 3) = msng_Target02mm
 
         objSheet.Cells(8, 1) = "CCE"
         objSheet.Cells(8, 2) = msng_CCE10mm
@@ -1955,7 +1970,7 @@ Public Class formDiagnostics
             End While
         End If
 
-        gridSummary.Rows(0).Cells(1).Value() = String.Format("{0:F4}", txtCCE10mm.Text)
+        gridSummary.Rows(0).Cells(1).Value() = String.Format("{0:F4}", CDbl(txtCCE10mm.Text))
         ' Rounded to 3 decimals and copied to the global, so the value is reused when the measure
         ' type is switched back to Diagnostic.
         msng_CCE10mm = System.Math.Round(CDbl(txtCCE10mm.Text), 3)
@@ -1985,7 +2000,7 @@ Public Class formDiagnostics
             End While
         End If
 
-        gridSummary.Rows(0).Cells(2).Value() = String.Format("{0:F4}", txtCCE02mm.Text)
+        gridSummary.Rows(0).Cells(2).Value() = String.Format("{0:F4}", CDbl(txtCCE02mm.Text))
         ' Rounded to 3 decimals and copied to the global, so the value is reused when the measure
         ' type is switched back to Diagnostic.
         msng_CCE02mm = System.Math.Round(CDbl(txtCCE02mm.Text), 3)
@@ -2100,8 +2115,6 @@ Public Class formDiagnostics
         Loop
 
         'Clear the Processing Status.
-        'Remove Final Incrementation
-        mint_Records -= 1
 
         dlgMessageBoard.txtNumberMeasured.Visible = False
         dlgMessageBoard.txtNumberMeasurements.Visible = False
@@ -2196,14 +2209,18 @@ Public Class formDiagnostics
 
             ' Here the error column is a percentage of the target, not the difference used for
             ' single measurements. Example: target 0.5 and value 0.51 give 2.0000. The Pass/Fail
-            ' cells are not written in this mode.
-            .Rows(0).Cells(2).Value = String.Format("{0:F4}", ((dbl10mm350 - msng_Target10mm) / msng_Target10mm * 100))
+            ' cells are not written in this mode. The error cell is left empty when the target is 0.
+            If msng_Target10mm <> 0 Then
+                .Rows(0).Cells(2).Value = String.Format("{0:F4}", ((dbl10mm350 - msng_Target10mm) / msng_Target10mm * 100))
+            End If
             .Rows(0).Cells(3).Value = String.Format("{0:F4}", dbl10mm350)
             .Rows(0).Cells(4).Value = String.Format("{0:F4}", dbl10mm260)
             .Rows(0).Cells(5).Value = String.Format("{0:F4}", dbl10mm280)
             .Rows(0).Cells(6).Value = String.Format("{0:F4}", dbl10mmRatio)
 
-            .Rows(0).Cells(8).Value = String.Format("{0:F4}", ((dbl02mm350 - msng_Target02mm) / msng_Target02mm * 100))
+            If msng_Target02mm <> 0 Then
+                .Rows(0).Cells(8).Value = String.Format("{0:F4}", ((dbl02mm350 - msng_Target02mm) / msng_Target02mm * 100))
+            End If
             .Rows(0).Cells(9).Value = String.Format("{0:F4}", dbl02mm350)
             .Rows(0).Cells(10).Value = String.Format("{0:F4}", dbl02mm260)
             .Rows(0).Cells(11).Value = String.Format("{0:F4}", dbl02mm280)

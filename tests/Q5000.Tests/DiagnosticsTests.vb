@@ -67,13 +67,21 @@ Public Class DiagnosticsTests
             Assert.Equal(second(0), gdbl_Report10mm(2), 4)
             Assert.Equal(first(1), gdbl_Report02mm(1), 4)
 
-            'Delete removes record 1; the other becomes record 1 and the summary is its own.
+            'Delete with no row selected does nothing; with record 1 selected it removes it, the
+            'other becomes record 1, and the summary and the next report are its own.
+            Dim pressDelete As Action = Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(diagnostics.gridRecord, {New KeyEventArgs(Keys.Delete)})
             diagnostics.gridRecord.ClearSelection()
+            pressDelete()
+            Assert.Equal("2", Cell(diagnostics.gridRecord, 0, 0))
             diagnostics.gridRecord.Rows(1).Selected = True
-            GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(diagnostics.gridRecord, {New KeyEventArgs(Keys.Delete)})
+            pressDelete()
             Assert.Equal({"1", second(0).ToString("0.0000")}, {Cell(diagnostics.gridRecord, 0, 0), Cell(diagnostics.gridRecord, 0, 3)})
             Assert.Equal(second(0), CDbl(Cell(summary, 2, 1)), 4)
             Assert.Equal("0.0000", Cell(summary, 6, 1))
+            Instrument.Answer("dlgProductInfo", Sub(dialog As dlgProductInfo) dialog.OK_Button.PerformClick())
+            diagnostics.ReportToolStripMenuItem.PerformClick()
+            Assert.Equal(second(0), g_myReportData.averageAbsorbance10mm, 4)
+            Assert.Equal(0.0, g_myReportData.measurementStdDeviation10mm, 4)
         Finally
             g_MySystemInfo.SpecValue.AcceptableStdDev10mm = 0
             diagnostics.Dispose()
