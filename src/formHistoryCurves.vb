@@ -278,6 +278,8 @@ Public Class formHistoryCurves
 
     Private Sub List_Curves()
         gridList_FileNames.Rows.Clear() 'remove all of the previous record in the grid
+        chkSelectAll.Checked = False
+        lblNumberFiles.Text = CStr(0)
         Dim sDate As String
         Dim sTestDate As String
         Dim sPath As String = cboUSB_List.Text
