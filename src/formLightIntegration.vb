@@ -33,6 +33,7 @@ Public Class formLightIntegration
 
     Private bgimagechart As Bitmap
     Private bggraphicchart As Graphics
+    Private Array_Indication_Image(1) As Bitmap
 
     Dim Array_Picture As ArrayList = New ArrayList
     Dim Array_New_IntegrationBox As ArrayList = New ArrayList
@@ -419,12 +420,15 @@ Public Class formLightIntegration
         Dim myreader As New BinaryReader(FS1)
         Dim j As Integer = 0
 
-        For j = 0 To 900
-            dblData_Standard(j) = myreader.ReadDouble()
-        Next
-        If Not FS1 Is Nothing Then   ' Close the file...
-            FS1.Close()
-        End If
+        Try
+            For j = 0 To 900
+                dblData_Standard(j) = myreader.ReadDouble()
+            Next
+        Finally
+            If Not FS1 Is Nothing Then   ' Close the file...
+                FS1.Close()
+            End If
+        End Try
     End Sub
 
     Private Sub buttonClearCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonClearCheck.Click
@@ -777,9 +781,9 @@ Public Class formLightIntegration
         filename = Join(Split(filename, " "), "")
 
         ' Spaces are stripped from the title, so "Light Intergration" becomes
-        ' "LightIntergration". hh is the 12-hour clock, so 09:15:30 and 21:15:30 on the same
-        ' day give the same name.
-        filename = gstr_fileNameScreenCapture + filename + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
+        ' "LightIntergration". HH is the 24-hour clock, so 09:15:30 and 21:15:30 on the same
+        ' day give different names.
+        filename = gstr_fileNameScreenCapture + filename + "_" + Now.ToString("yyyyMMddHHmmss") + ".png"
 
         Clipboard.SetDataObject(bmp, True)
         filename = IO.Path.Combine(gstr_archiveFolder_Data, filename)
@@ -885,26 +889,8 @@ Public Class formLightIntegration
 
 
         strFileName = ""
-        If gbln_noExcel = True Then
-            Dim objWriter As StreamWriter
-
-            Dim intCount As Integer
-            strFileName = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddhhmmss") + ".txt"
-            objWriter = New StreamWriter(strFileName)
-            Dim myString As String
-
-            ' Each line ends with a comma after its last field.
-            For intCount = 0 To intRow
-                myString = ""
-                For intColumnIndex = 0 To intColumn - 1
-                    myString = myString + Convert.ToString(gstr_dataForExport(intCount, intColumnIndex)) & ","
-                Next
-                objWriter.WriteLine(myString)
-            Next
-            objWriter.Close()
-            Process.Start("notepad.exe", strFileName)
-            objWriter.Dispose()
-        Else
+        Dim blnExportToText As Boolean = gbln_noExcel
+        If Not blnExportToText Then
             Try
                 ' start Excel and get Application object
                 strFileName = gstr_fileNameReport + "_" + Me.Text
@@ -931,8 +917,28 @@ Public Class formLightIntegration
                 MessageBoxButtons.OK, _
                 MessageBoxIcon.Information)
 
+                blnExportToText = True
             End Try
+        End If
+        If blnExportToText Then
+            Dim objWriter As StreamWriter
 
+            Dim intCount As Integer
+            strFileName = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddHHmmss") + ".txt"
+            objWriter = New StreamWriter(strFileName)
+            Dim myString As String
+
+            ' Each line ends with a comma after its last field.
+            For intCount = 0 To intRow
+                myString = ""
+                For intColumnIndex = 0 To intColumn - 1
+                    myString = myString + Convert.ToString(gstr_dataForExport(intCount, intColumnIndex)) & ","
+                Next
+                objWriter.WriteLine(myString)
+            Next
+            objWriter.Close()
+            Process.Start("notepad.exe", strFileName)
+            objWriter.Dispose()
         End If
 
 
@@ -993,6 +999,8 @@ Public Class formLightIntegration
 
                 End If
                 formInitialization()
+                chkNoise.Checked = False
+                chkNoise.Visible = gbln_isEngineerMode
                 pnl360Time.Visible = gbln_isEngineerMode
                 pnl850Time.Visible = gbln_isEngineerMode
                 LabelLowTarget.Visible = gbln_isEngineerMode
@@ -1082,8 +1090,12 @@ Public Class formLightIntegration
         mypen.Color = Color.Black
 
         gf_drawIndication(bggraphicchart, Convert.ToInt32(nmcWave.Value), mypen, 0)
+        mypen.Dispose()
+        bggraphicchart.Dispose()
 
         Array_Picture(intTabPagesIndex).Image = bgimagechart
+        If Array_Indication_Image(intTabPagesIndex) IsNot Nothing Then Array_Indication_Image(intTabPagesIndex).Dispose()
+        Array_Indication_Image(intTabPagesIndex) = bgimagechart
     End Sub
 
     Private Sub nmcWave_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nmcWave.ValueChanged
