@@ -445,7 +445,7 @@ Public Class formCell
 
 ExcelExitPoint:
         If int_exportToText = True Then
-            strFileName = gstr_fileNameReport & "_" & Now().ToString("yyyyMMddhhmmss") & ".txt"
+            strFileName = gstr_fileNameReport & "_" & Now().ToString("yyyyMMddHHmmss") & ".txt"
             myWriter = New System.IO.StreamWriter(strFileName)
 
             sLine = ""
@@ -479,7 +479,7 @@ ExcelExitPoint:
         ' Spaces are removed from the title, so "Cell Culture" becomes "CellCulture".
         strFile = Join(Split(strFile, " "), "")
 
-        strFile = gstr_fileNameScreenCapture & strFile & "_" & Now().ToString("yyyyMMddhhmmss") & ".png"
+        strFile = gstr_fileNameScreenCapture & strFile & "_" & Now().ToString("yyyyMMddHHmmss") & ".png"
         ' With True, the image stays on the clipboard after the program exits.
         Clipboard.SetDataObject(bmpScreenCapture, True)
 

@@ -362,7 +362,7 @@ Public Class formDNA
 
         Dim filename As String
         filename = String.Empty
-        filename = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+        filename = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
 
         filename = gf_fileSaveAs(filename, gstr_archiveFolder_Data)
 
@@ -632,7 +632,7 @@ Public Class formDNA
         End If
 
         If IsHasError Then
-            fileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            fileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
 
             Dim writer As New StreamWriter(fileName)
             Dim strData As String = ""
@@ -674,7 +674,7 @@ Public Class formDNA
         Dim strStr As String = Me.Text
         ' Removes spaces from the title for the file name: "Nucleic Acid" gives "NucleicAcid".
         strStr = Join(Split(strStr, " "), "")
-        Dim fileString As String = gstr_fileNameScreenCapture & strStr & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        Dim fileString As String = gstr_fileNameScreenCapture & strStr & "_" & Now.ToString("yyyyMMddHHmmss") & ".png"
         ' True keeps the image on the clipboard after the application exits.
         Windows.Forms.Clipboard.SetDataObject(bm, True)
 

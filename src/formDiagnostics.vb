@@ -670,7 +670,7 @@ Public Class formDiagnostics
         Dim strScreenFileName As String = Me.Text
         ' Removes the spaces from the form title for the file name.
         strScreenFileName = Join(Split(strScreenFileName, " "), "")
-        strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
+        strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddHHmmss") + ".png"
         ' Passing True keeps the image on the clipboard after the application exits.
         Clipboard.SetDataObject(objBitmap, True)
         strScreenFileName = IO.Path.Combine(gstr_archiveFolder_Data, strScreenFileName)
@@ -1501,7 +1501,7 @@ Public Class formDiagnostics
 
                 'Saving to system drive.
                 Dim strScreenFileName As String = "DiagnosticReport"
-                strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
+                strScreenFileName = gstr_fileNameScreenCapture + strScreenFileName + "_" + Now.ToString("yyyyMMddHHmmss") + ".png"
                 strScreenFileName = IO.Path.Combine(gstr_archiveFolder_Data, strScreenFileName)
                 myReportBitmap.Save(strScreenFileName, System.Drawing.Imaging.ImageFormat.Png)
                 System.Diagnostics.Process.Start("mspaint.exe", strScreenFileName)
@@ -1854,7 +1854,7 @@ Public Class formDiagnostics
         sg_FileName = sg_FileName & "_" & g_myReportData.detectorSerialNumber
 
         'Date String.
-        sg_FileName = sg_FileName & "_" & Now.ToString("yyyyMMddhhmmss") & ".xls"
+        sg_FileName = sg_FileName & "_" & Now.ToString("yyyyMMddHHmmss") & ".xls"
 
         'Export Data to Excel Sheet.
         Dim obj_Report As New Microsoft.Office.Interop.Excel.Application

@@ -511,7 +511,7 @@ Public Class formLabeledProteins
         End If
 
         If bln_isNOTExcel Then
-            str_SaveFileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            str_SaveFileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
             Dim textFile__1 As New IO.StreamWriter(str_SaveFileName)
             Dim txtLine As String = ""
             For iRowNo = 0 To iRowCount
@@ -540,7 +540,7 @@ Public Class formLabeledProteins
         Dim str_formatFileName As String = [Text]
         ' Spaces are removed from the title, so "Labeled Proteins" becomes "LabeledProteins".
         str_formatFileName = Join(Split(str_formatFileName, " "), "")
-        str_formatFileName = gstr_fileNameScreenCapture + str_formatFileName + "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        str_formatFileName = gstr_fileNameScreenCapture + str_formatFileName + "_" & Now.ToString("yyyyMMddHHmmss") & ".png"
 
         ' Passing True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmp_Snapshot, True)

@@ -575,7 +575,7 @@ Public Class formMicroArray
         End If
 
         If bln_noMSExcel = True Then
-            fileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            fileName = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
             Dim objStreamWriter As New StreamWriter(fileName)
             Dim strLine As String = ""
             For i As Integer = 0 To cntNumber
@@ -607,7 +607,7 @@ Public Class formMicroArray
         Dim FileName As String = Me.Text
         ' Spaces are removed, e.g. "Micro Array" becomes "MicroArray".
         FileName = Join(Split(FileName, " "), "")
-        FileName = gstr_fileNameScreenCapture & FileName & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        FileName = gstr_fileNameScreenCapture & FileName & "_" & Now.ToString("yyyyMMddHHmmss") & ".png"
         ' True keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmpCapture, True)
 

@@ -304,7 +304,7 @@ Public Class formProteinAssay
         ' Spaces are removed from the title. Example: "Protein Assay" gives "ProteinAssay_" plus
         ' the timestamp.
         strFilename = Join(Split(strFilename, " "), "")
-        strFilename = gstr_fileNameScreenCapture + strFilename + "_" + Now.ToString("yyyyMMddhhmmss") + ".png"
+        strFilename = gstr_fileNameScreenCapture + strFilename + "_" + Now.ToString("yyyyMMddHHmmss") + ".png"
         ' The True flag keeps the image on the clipboard after the application exits.
         Clipboard.SetDataObject(myBitmap, True)
 
@@ -707,7 +707,7 @@ Public Class formProteinAssay
             End Try
         End If
         If flag Then
-            strFilename = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddhhmmss") + ".txt"
+            strFilename = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddHHmmss") + ".txt"
             FSrStream = New StreamWriter(strFilename)
             For i = 0 To intRowValue
                 line = ""

@@ -485,7 +485,7 @@ Public Class formRegressionCurve
         Dim myFileName As String = Text
         ' Spaces are removed from the title, so "Regression Curve" becomes "RegressionCurve".
         myFileName = Join(Split(myFileName, " "), "")
-        myFileName = gstr_fileNameScreenCapture & myFileName & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        myFileName = gstr_fileNameScreenCapture & myFileName & "_" & Now.ToString("yyyyMMddHHmmss") & ".png"
         ' The True argument keeps the image on the clipboard after the program exits.
         Clipboard.SetDataObject(bmp1, True)
 
@@ -534,7 +534,7 @@ Public Class formRegressionCurve
 
         'write to notepad
         If gbln_noExcel = True Then
-            FilePath = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            FilePath = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
             Dim objWriter As New System.IO.StreamWriter(FilePath)
             'Write coefficient data
             Dim strLine As String = ""

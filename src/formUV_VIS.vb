@@ -141,7 +141,7 @@ Public Class formUV_VIS
         ' Excel first; without it, or when it fails, the spectrum goes to a text file the user names.
         Dim intCurve As Integer = mint_Records - gridRecord.SelectedRows(0).Index
         If gbln_noExcel OrElse Not gf_CurveData_To_Excel(intCurve) Then
-            Dim filename As String = gf_fileSaveAs(gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt", gstr_archiveFolder_Data)
+            Dim filename As String = gf_fileSaveAs(gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt", gstr_archiveFolder_Data)
             If filename <> "" Then gf_CurveData_To_Text(filename, intCurve)
         End If
     End Sub

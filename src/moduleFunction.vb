@@ -1196,7 +1196,7 @@ ErrorHandler:
             End Try
         End If
         If IsHasError Then
-            Dim fileName As String = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddhhmmss") & ".txt"
+            Dim fileName As String = gstr_fileNameReport & "_" & Now.ToString("yyyyMMddHHmmss") & ".txt"
             gf_Export_To_TextFile(intColumns, intRows, fileName)
             System.Diagnostics.Process.Start("notepad.exe", fileName)
         End If
@@ -1279,7 +1279,7 @@ ErrorHandler:
         g.CopyFromScreen(frm.Bounds.X, frm.Bounds.Y, 0, 0, frm.Size, CopyPixelOperation.SourceCopy)
 
         ' Removes spaces from the title for the file name: "Protein A280" gives "ProteinA280".
-        Dim fileString As String = gstr_archiveFolder_Data & "\" & gstr_fileNameScreenCapture & Join(Split(frm.Text, " "), "") & "_" & Now.ToString("yyyyMMddhhmmss") & ".png"
+        Dim fileString As String = gstr_archiveFolder_Data & "\" & gstr_fileNameScreenCapture & Join(Split(frm.Text, " "), "") & "_" & Now.ToString("yyyyMMddHHmmss") & ".png"
         Windows.Forms.Clipboard.SetDataObject(bm, True)
         Using stream As New FileStream(fileString, FileMode.Create)
             bm.Save(stream, Imaging.ImageFormat.Png)
