@@ -127,7 +127,7 @@ Public Class formCell
 
             ' Only files that load successfully are counted as records and shown.
             For i As Integer = 0 To g_listFileName.Count - 1
-                If gf_CurveData_Retrieve(i + 1, g_listFileName(i)) = True Then
+                If gf_CurveData_Retrieve(mint_Records + 1, g_listFileName(i)) = True Then
                     mint_Records += 1
                     g_numberOfPixels = g_curveInfo.dataSize
                     gridRecord.Rows.Insert(0)

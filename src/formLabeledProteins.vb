@@ -190,10 +190,10 @@ Public Class formLabeledProteins
             textboxSampleID.ReadOnly = True
             textboxSampleID.BackColor = Color.White
             comboboxSampleType.DropDownStyle = ComboBoxStyle.Simple
-            ' Files are numbered 1..n in list order. Each is inserted at the top, so the last file
+            ' Files read are numbered 1..n in list order. Each is inserted at the top, so the last file
             ' ends in row 0.
             For iRow = 0 To g_listFileName.Count - 1 ' Read in measured curve from list view 
-                If gf_CurveData_Retrieve(iRow + 1, g_listFileName.Item(iRow)) Then
+                If gf_CurveData_Retrieve(mint_Records + 1, g_listFileName.Item(iRow)) Then
                     mint_Records = mint_Records + 1
                     g_numberOfPixels = g_curveInfo.dataSize
                     Call gridRecord.Rows.Insert(0)

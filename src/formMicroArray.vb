@@ -210,7 +210,7 @@ Public Class formMicroArray
             comboboxSampleType.DropDownStyle = ComboBoxStyle.Simple
             For i = 0 To g_listFileName.Count - 1
                 ' Failed files are skipped and do not use up a record number.
-                If gf_CurveData_Retrieve(i + 1, g_listFileName(i)) = True Then
+                If gf_CurveData_Retrieve(mint_Records + 1, g_listFileName(i)) = True Then
                     mint_Records += 1
                     ' The pixel count follows the file that was just read.
                     g_numberOfPixels = g_curveInfo.dataSize

@@ -72,7 +72,7 @@ Public Class formProA280
             ' History files load in list order and each is inserted at the top, so the last file
             ' ends in row 0 with the highest curve number.
             For i As Integer = 0 To g_listFileName.Count - 1
-                If gf_CurveData_Retrieve(i + 1, g_listFileName(i)) Then
+                If gf_CurveData_Retrieve(mint_Records + 1, g_listFileName(i)) Then
                     mint_Records += 1
                     g_numberOfPixels = g_curveInfo.dataSize
                     gridRecord.Rows.Insert(0)
