@@ -813,7 +813,9 @@ Public Class formLabeledProteins
         ' left edge. The negative x places the label along the rotated axis.
         e.Graphics.TranslateTransform(8, 100)
         e.Graphics.RotateTransform(270)
-        e.Graphics.DrawString("10mm Absorbance", New Font("Serif", 8, FontStyle.Regular), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 8, FontStyle.Regular)
+            e.Graphics.DrawString("10mm Absorbance", labelFont, Brushes.Black, -200, 2)
+        End Using
         MaxAbsorb = CSng(nmcMaxAbsorbance.Value)
         Call CrossIndication(e.Graphics, Convert.ToInt32(nmcWave.Value), MaxAbsorb, "", 0)
     End Sub

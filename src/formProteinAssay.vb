@@ -920,7 +920,9 @@ Public Class formProteinAssay
         ' The text point (-200, 2) lands at x 2, y 280 on the picture box.
         e.Graphics.TranslateTransform(0.0F, 80.0F)
         e.Graphics.RotateTransform(270.0F)
-        e.Graphics.DrawString("Absorbance (1 mm)", New Font("Serif", 9), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 9)
+            e.Graphics.DrawString("Absorbance (1 mm)", labelFont, Brushes.Black, -200, 2)
+        End Using
     End Sub
 
     Private Sub buttonResetAll_Click(ByVal sender As System.Object, _

@@ -264,7 +264,9 @@ Public Class formRegressionCurve
         ' paint, over the image.
         e.Graphics.TranslateTransform(0, 80)
         e.Graphics.RotateTransform(270)
-        e.Graphics.DrawString("Absorbance (1 mm)", New Font("Serif", 10), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 10)
+            e.Graphics.DrawString("Absorbance (1 mm)", labelFont, Brushes.Black, -200, 2)
+        End Using
     End Sub
     Private Sub Plot_Points()
         '   Put the points on the background image

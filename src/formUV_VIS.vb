@@ -270,7 +270,9 @@ Public Class formUV_VIS
         ' The turn applies before the shift, so the label reads bottom to top along the Y axis.
         e.Graphics.TranslateTransform(8, 100)
         e.Graphics.RotateTransform(270)
-        e.Graphics.DrawString("Absorbance", New Font("Serif", 8, FontStyle.Regular), Brushes.Black, -200, 2)
+        Using labelFont As New Font("Serif", 8, FontStyle.Regular)
+            e.Graphics.DrawString("Absorbance", labelFont, Brushes.Black, -200, 2)
+        End Using
         CrossIndication(e.Graphics, CInt(nmcWave.Value), CType(nmcMaxAbsorbance.Value, Single), "", 0)
     End Sub
 #End Region

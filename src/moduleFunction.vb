@@ -2525,8 +2525,11 @@ ErrorHandler:
 
             gstr_DrawString = wave.ToString & " nm, " & String.Format("{0:F3}", dblValue)
             g_Label_Point = New Point(CInt(sngX) + 4, CInt(sngY) - 16)
-            g.DrawString(gstr_DrawString, New Font("Gulim", 8, FontStyle.Regular), Brushes.Black, g_Label_Point)
+            Using labelFont As New Font("Gulim", 8, FontStyle.Regular)
+                g.DrawString(gstr_DrawString, labelFont, Brushes.Black, g_Label_Point)
+            End Using
         End If
+        myPen.Dispose()
 
         Return wave
     End Function
