@@ -899,9 +899,13 @@ Public Class formLabeledProteins
 
         Call gf_drawCurve_Absorbance(myGraphic, MaxAbsorb, myCurvePen, 30)
 
+        Dim oldChart As Image = gimg_bgImage_Chart
         gimg_bgImage_Chart = myBackupImage
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
+        myGraphic.Dispose()
+        myCurvePen.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot myBackupImage AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     Private Sub Update_Displaying(ByVal curveID As Integer)
@@ -1009,9 +1013,12 @@ Public Class formLabeledProteins
         If Not g_MyWindow.MinWave = 0 Then
             gf_BGW_Absorbance(g_bg, CSng(nmcMaxAbsorbance.Value), False)
         End If
+        g_bg.Dispose()
+        Dim oldBlank As Image = gimg_bgImage_Blank
         gimg_bgImage_Blank = bmp_bg
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot bmp_bg Then oldBlank.Dispose()
     End Sub
 
 

@@ -989,9 +989,13 @@ Public Class formMicroArray
         gdbl_myCurveArray = g_curve.data_1
 
         gf_drawCurve_Absorbance(gr_1, maxAbsorbance, mypen_1, 30)
+        Dim oldChart As Image = gimg_bgImage_Chart
         gimg_bgImage_Chart = bm_Width
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
+        gr_1.Dispose()
+        mypen_1.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot bm_Width AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     ''' <summary>
@@ -1126,10 +1130,13 @@ Public Class formMicroArray
         If g_MyWindow.MinWave <> 0 Then
             gf_BGW_Absorbance(g_0, Convert.ToSingle(nmcMaxAbsorbance.Value), False)
         End If
+        g_0.Dispose()
 
+        Dim oldBlank As Image = gimg_bgImage_Blank
         gimg_bgImage_Blank = box
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot box Then oldBlank.Dispose()
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

@@ -334,11 +334,16 @@ Public Class formProA280
         Dim g As Graphics = Graphics.FromImage(bgwFile)
         g.ScaleTransform(0.001F, 0.001F)
         gdbl_myCurveArray = g_curveDictionary(curveID).data_1
-        gf_drawCurve_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), New Pen(Color.Black), 30)
+        Using curvePen As New Pen(Color.Black)
+            gf_drawCurve_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), curvePen, 30)
+        End Using
 
+        Dim oldChart As Image = gimg_bgImage_Chart
         gimg_bgImage_Chart = bgwFile
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
+        g.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     ''' <summary>
@@ -380,10 +385,14 @@ Public Class formProA280
     ''' </summary>
     Private Sub Window_Layout()
         Dim bgwFile As New Bitmap(PictureBox_Spectrum.Width, PictureBox_Spectrum.Height)
-        gf_BGW_Absorbance(Graphics.FromImage(bgwFile), CType(nmcMaxAbsorbance.Value, Single), False)
+        Using g As Graphics = Graphics.FromImage(bgwFile)
+            gf_BGW_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), False)
+        End Using
+        Dim oldBlank As Image = gimg_bgImage_Blank
         gimg_bgImage_Blank = bgwFile
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
+        If oldBlank IsNot Nothing Then oldBlank.Dispose()
     End Sub
 
 End Class
