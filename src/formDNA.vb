@@ -598,9 +598,10 @@ Public Class formDNA
         If gbln_noExcel Then
             IsHasError = True
         Else
+            Dim objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
             Try
                 fileName = gstr_fileNameReport & "_" & Text
-                Dim objExcel As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application
+                objExcel = New Microsoft.Office.Interop.Excel.Application
                 objExcel.Workbooks.Add()
 
                 'fill data to excel'
@@ -622,6 +623,10 @@ Public Class formDNA
 
                 objExcel = Nothing
             Catch ex As Exception
+                If objExcel IsNot Nothing Then
+                    objExcel.DisplayAlerts = False
+                    objExcel.Quit()
+                End If
                 Dim strMsg_1 As String = "Error was occured when export data to Excel." & vbCr & _
                 "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr & vbCrLf & _
                 "Click on 'OK' to save your data in txt file."

@@ -608,12 +608,13 @@ Public Class formDiagnostics
             sw = Nothing
 
         Else
+            Dim obj_Report As Microsoft.Office.Interop.Excel.Application = Nothing
             Try
 
                 sg_ReportName = gstr_fileNameReport + "_" + Me.Text
 
                 'Export Data to Excel Sheet.
-                Dim obj_Report As New Microsoft.Office.Interop.Excel.Application
+                obj_Report = New Microsoft.Office.Interop.Excel.Application
 
                 obj_Report.Workbooks.Add()
 
@@ -630,6 +631,10 @@ Public Class formDiagnostics
                 obj_Report = Nothing
 
             Catch ex As Exception
+                If obj_Report IsNot Nothing Then
+                    obj_Report.DisplayAlerts = False
+                    obj_Report.Quit()
+                End If
 
                 Dim sg_ErrorInfo As String
 

@@ -485,10 +485,11 @@ Public Class formLabeledProteins
         If gbln_noExcel Then
             bln_isNOTExcel = True
         Else
+            Dim xlApp As Excel.ApplicationClass = Nothing
             Try
                 str_SaveFileName = gstr_fileNameReport & "_" & Me.Text
 
-                Dim xlApp As New Excel.ApplicationClass
+                xlApp = New Excel.ApplicationClass
                 xlApp.Workbooks.Add()
 
                 For iRowNo = 0 To iRowCount
@@ -500,6 +501,10 @@ Public Class formLabeledProteins
                 xlApp.Visible = True
                 xlApp = Nothing
             Catch ex As Exception
+                If xlApp IsNot Nothing Then
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                End If
                 Dim str_ExcelNotOK As String = "Error was occured when export data to Excel." & Chr(13)
                 str_ExcelNotOK += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & Chr(13)
                 str_ExcelNotOK += Chr(13) & Chr(10)

@@ -891,10 +891,11 @@ Public Class formLightIntegration
         strFileName = ""
         Dim blnExportToText As Boolean = gbln_noExcel
         If Not blnExportToText Then
+            Dim myExcel As Excel.Application = Nothing
             Try
                 ' start Excel and get Application object
                 strFileName = gstr_fileNameReport + "_" + Me.Text
-                Dim myExcel As Excel.Application = New Excel.ApplicationClass
+                myExcel = New Excel.ApplicationClass
                 myExcel.Workbooks.Add()
 
                 For intSource = 0 To intRow
@@ -907,6 +908,10 @@ Public Class formLightIntegration
                 myExcel.Visible = True
                 myExcel = Nothing
             Catch ex As Exception
+                If myExcel IsNot Nothing Then
+                    myExcel.DisplayAlerts = False
+                    myExcel.Quit()
+                End If
                 Dim alarminfo As String
                 alarminfo = "Error was occured when export data to Excel." + Chr(13)
                 alarminfo = alarminfo + "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " + Chr(13)

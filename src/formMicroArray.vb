@@ -549,9 +549,9 @@ Public Class formMicroArray
         If gbln_noExcel = True Then
             bln_noMSExcel = True
         Else
+            Dim oXLApp As Microsoft.Office.Interop.Excel.Application = Nothing
             Try
                 fileName = gstr_fileNameReport & "_" & Me.Text
-                Dim oXLApp As Microsoft.Office.Interop.Excel.Application
                 ' The workbook is left open and visible for the user to save.
                 oXLApp = New Microsoft.Office.Interop.Excel.ApplicationClass
                 oXLApp.Workbooks.Add()
@@ -565,6 +565,10 @@ Public Class formMicroArray
                 oXLApp.Visible = True
                 oXLApp = Nothing
             Catch ex As Exception
+                If oXLApp IsNot Nothing Then
+                    oXLApp.DisplayAlerts = False
+                    oXLApp.Quit()
+                End If
                 Dim message As String = "Error was occured when export data to Excel." & vbCr
                 message += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
                 message += vbCrLf

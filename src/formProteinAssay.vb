@@ -683,9 +683,10 @@ Public Class formProteinAssay
         If gbln_noExcel Then
             flag = True
         Else
+            Dim xlApp As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
             Try
                 strFilename = gstr_fileNameReport + "_" + Me.Text
-                Dim xlApp As New Microsoft.Office.Interop.Excel.ApplicationClass
+                xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass
                 With xlApp
                     .Workbooks.Add()
                     For intRow = 0 To intRowValue
@@ -699,6 +700,10 @@ Public Class formProteinAssay
                     xlApp = Nothing
                 End With
             Catch ex As Exception
+                If xlApp IsNot Nothing Then
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                End If
                 msg = "Error was occured when export data to Excel." + vbCr
                 msg &= "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " + vbCr
                 msg &= vbCrLf + "Click on 'OK' to save your data in txt file."

@@ -2901,9 +2901,10 @@ ErrorHandler:
         End If
 
         'Start the raw-data storage operation with appropriate error-trapping.
+        Dim oExcel As Excel.Application = Nothing
         Try
             'start excel and get application object
-            Dim oExcel As New Excel.Application
+            oExcel = New Excel.Application
             'get a new workbook
             oExcel.Workbooks.Add()
             'Set headers
@@ -2932,6 +2933,10 @@ ErrorHandler:
             gf_CurveData_To_Excel = True
 
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
             Dim strErrorMessage As String = "Error was occured when export data to Excel." & vbCr
             strErrorMessage += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
             strErrorMessage += vbCrLf
