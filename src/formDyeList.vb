@@ -151,10 +151,13 @@ Public Class formDyeList
         Dim FileNumber As Integer = FreeFile()
         Dim path As String = gstr_archiveFolder_Source & "\" & "Dye.dat"
         FileOpen(FileNumber, path, OpenMode.Binary, OpenAccess.Write, OpenShare.LockRead)
-        ' The whole array is written in binary, including its empty trailing entries.
-        FilePut(FileNumber, g_strDye)
-        ' With no arguments, every file opened with FileOpen is closed.
-        FileClose()
+        Try
+            ' The whole array is written in binary, including its empty trailing entries.
+            FilePut(FileNumber, g_strDye)
+        Finally
+            ' With no arguments, every file opened with FileOpen is closed.
+            FileClose()
+        End Try
     End Sub
 
     Private Sub buttonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonExit.Click
