@@ -89,7 +89,7 @@ Public Class dlgSystemConfiguration
     End Sub
 
     Private Sub dlgSystemConfiguration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sng_payKey As Single
+        Dim sng_defaultTarget As Single
         Dim bln_isOnline = False
 
         mbln_isEditEnabled = False
@@ -215,15 +215,15 @@ Public Class dlgSystemConfiguration
             Me.txtCCE_5.Text = CStr(1)
 
             ' The default target depends only on whether gstr_modelNumber contains "+".
-            sng_payKey = 0.0
+            sng_defaultTarget = 0.0
             If 0 = InStr(gstr_modelNumber, "+") Then
-                sng_payKey = 0.674
+                sng_defaultTarget = 0.674
             Else
-                sng_payKey = 0.636
+                sng_defaultTarget = 0.636
             End If
-            Me.txtTarget_1.Text = CStr(sng_payKey)
-            Me.txtTarget_2.Text = CStr(sng_payKey / 5)
-            Me.txtTarget_5.Text = CStr(sng_payKey / 20)
+            Me.txtTarget_1.Text = CStr(sng_defaultTarget)
+            Me.txtTarget_2.Text = CStr(sng_defaultTarget / 5)
+            Me.txtTarget_5.Text = CStr(sng_defaultTarget / 20)
 
             Me.txtCCE_1_EngData.Text = CStr(gsng_calculatedCCE_10mm)
             Me.txtCCE_2_EngData.Text = CStr(gsng_calculatedCCE_02mm)
