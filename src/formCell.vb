@@ -620,7 +620,7 @@ ExcelExitPoint:
 
     Private Sub bgwMoveBack_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMoveBack.DoWork
         ' This runs on a worker thread, so it must not touch any form control.
-        GPIO_MoveTo(2)
+        GPIO_MoveTo(position._x02mm)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

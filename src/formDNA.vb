@@ -1007,7 +1007,7 @@ Public Class formDNA
     Private Sub bgwMoveBack_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMoveBack.DoWork
         LOG(Now(), MethodBase.GetCurrentMethod().Name)
         ' Runs on a worker thread. The scan handlers wait on IsBusy before scanning.
-        GPIO_MoveTo(2)
+        GPIO_MoveTo(position._x02mm)
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

@@ -842,7 +842,7 @@ Public Class formLabeledProteins
     End Sub
 
     Private Sub bgwMoveBack_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMoveBack.DoWork
-        GPIO_MoveTo(2)
+        GPIO_MoveTo(position._x02mm)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

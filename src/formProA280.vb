@@ -288,7 +288,7 @@ Public Class formProA280
 #Region "Moveback Function"
     Private Sub bgwMoveBack_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMoveBack.DoWork
         ' Runs on a worker thread. The scan handlers wait on IsBusy before scanning.
-        GPIO_MoveTo(2)
+        GPIO_MoveTo(position._x02mm)
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

@@ -1007,7 +1007,7 @@ Public Class formProteinAssay
 
     Private Sub bgwMoveBack_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwMoveBack.DoWork
         ' Runs on the worker thread; completion re-arms scanning.
-        GPIO_MoveTo(2)
+        GPIO_MoveTo(position._x02mm)
     End Sub
 
     Private Sub ProteinType_Selected(ByVal index As Integer)

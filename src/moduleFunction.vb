@@ -218,7 +218,7 @@ Module moduleFunction
             dlgMessageBoard.lblMessage.Text = "Moving to position @ 0.2 mm"
             dlgMessageBoard.Refresh()
             If MotorMove Then
-                Call GPIO_MoveTo(2)
+                Call GPIO_MoveTo(position._x02mm)
             End If
 
         End If
@@ -410,7 +410,7 @@ Module moduleFunction
             ' Move back to 0.2mm
             LOG(Now, "Move back to 0.2mm")
             If iScan <> 3 Then
-                GPIO_MoveTo(2)
+                GPIO_MoveTo(position._x02mm)
             End If
         End If
         DurringLowSpeedMotor:
