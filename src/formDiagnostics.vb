@@ -1192,7 +1192,7 @@ Public Class formDiagnostics
                 If gbln_isEngineerMode Then
 
                     gbln_isEngineerMode = Not gbln_isEngineerMode
-                    gint_operatingMode = 1
+                    gint_operatingMode = CUSTOMER_MODE
 
                     'Clear the Summary Table Title.
                     If gridSummary.Rows.Count > 7 Then
@@ -1212,7 +1212,7 @@ Public Class formDiagnostics
                         sg_password = myPasswordDlg.txtPassword.Text
                         If sg_password = "<ENGINEER_PASSWORD>" Then
                             gbln_isEngineerMode = Not gbln_isEngineerMode
-                            gint_operatingMode = 0
+                            gint_operatingMode = ENGINEER_MODE
 
                             ' Inserting the CCE row moves every summary row down by one, matching
                             ' the offset used when the table is updated.

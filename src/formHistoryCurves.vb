@@ -101,15 +101,15 @@ Public Class formHistoryCurves
             Case "Protein A280"
                 formProA280.Show()
             Case "Protein BCA"
-                gint_ProteinType = 1
+                gint_ProteinType = BCA
                 formProteinAssay.Text = "Protein BCA Assay"
                 formProteinAssay.Show()
             Case "Protein Loway"
-                gint_ProteinType = 3
+                gint_ProteinType = LOWRY
                 formProteinAssay.Text = "Protein Lowry Assay"
                 formProteinAssay.Show()
             Case "Protein Bradford"
-                gint_ProteinType = 2
+                gint_ProteinType = BRADFORD
                 formProteinAssay.Text = "Protein Bradford Assay"
                 formProteinAssay.Show()
             Case Else
