@@ -10,7 +10,7 @@ Public Class dlgConfiguration
     ''' </summary>
     Dim mstr_filePath = gstr_archiveFolder_Source & "\Config.pht"
 
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         Dim sngCheck As Single
         If Not (Single.TryParse(txtTarget10mm.Text, sngCheck) AndAlso Single.TryParse(txtTarget02mm.Text, sngCheck) _

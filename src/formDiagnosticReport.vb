@@ -14,7 +14,7 @@ Public Class formDiagnosticReport
     ''' Clears the highlight on a selected cell so the read-only grid shows no selection.
     ''' Unselecting a cell raises SelectionChanged again, so this repeats until no cell is selected.
     ''' </summary>
-    Private Sub gridSummary_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridDiagnosticSummary.SelectionChanged
+    Private Sub gridDiagnosticSummary_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridDiagnosticSummary.SelectionChanged
         If (gridDiagnosticSummary.SelectedCells.Count > 0) Then
             gridDiagnosticSummary.SelectedCells(0).Selected = False
         End If

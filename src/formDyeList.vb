@@ -20,7 +20,7 @@ Public Class formDyeList
             e.Cancel = True
         End If
     End Sub
-    Private Sub formDyeEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub formDyeList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LOG(Now(), System.Reflection.MethodBase.GetCurrentMethod.Name)
 
         Dim DyeNum As Integer = 0

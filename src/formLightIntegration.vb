@@ -613,7 +613,7 @@ Public Class formLightIntegration
 
 #Region " Control and Sub Component "
 
-    Private Sub MixedControls_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub buttonApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles buttonApply850.Click, buttonApply360.Click
 
         ' The tab index, not the clicked button, picks the range. Each Apply button sits on

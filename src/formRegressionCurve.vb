@@ -258,7 +258,7 @@ Public Class formRegressionCurve
             Call Chart_Plot()
         End If
     End Sub
-    Private Sub PictureBox_Spectrum_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picRegressionCurve.Paint
+    Private Sub picRegressionCurve_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picRegressionCurve.Paint
         ' After moving the origin down 80 and turning 270 degrees, the text point (-200, 2) lands
         ' at pixel (2, 280) and the label runs upward along the left edge. It is drawn on every
         ' paint, over the image.
