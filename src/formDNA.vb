@@ -1075,8 +1075,8 @@ Public Class formDNA
         LOG(Now(), MethodBase.GetCurrentMethod().Name)
 
         Dim absorbanceMaxValue As Single = CType(nmcMaxAbsorbance.Value, Single)
-        Dim bgwFile As New Bitmap(gimg_bgImage_Blank)
-        Dim g As Graphics = Graphics.FromImage(bgwFile)
+        Dim chartBitmap As New Bitmap(gimg_bgImage_Blank)
+        Dim g As Graphics = Graphics.FromImage(chartBitmap)
         g.ResetTransform()
         g.ScaleTransform(0.001F, 0.001F)
         Dim myPen As New Pen(Brushes.Blue)
@@ -1108,12 +1108,12 @@ Public Class formDNA
         End If
 
         Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = bgwFile
+        gimg_bgImage_Chart = chartBitmap
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
         g.Dispose()
         myPen.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot bgwFile AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
     ''' <summary>
     ''' Fills row 0 from curve curveID, so the caller must insert the new row at index 0 first.
@@ -1192,8 +1192,8 @@ Public Class formDNA
     Private Sub Window_Layout()
 
         LOG(Now(), MethodBase.GetCurrentMethod().Name)
-        Dim bgwFile As New Bitmap(PictureBox_Spectrum.Width, PictureBox_Spectrum.Height)
-        Dim g As Graphics = Graphics.FromImage(bgwFile)
+        Dim blankBitmap As New Bitmap(PictureBox_Spectrum.Width, PictureBox_Spectrum.Height)
+        Dim g As Graphics = Graphics.FromImage(blankBitmap)
 
         ' Axes are drawn only once the wave range has been set.
         If Not (g_MyWindow.MinWave = 0) Then
@@ -1201,12 +1201,12 @@ Public Class formDNA
         End If
 
         Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = bgwFile
+        gimg_bgImage_Blank = blankBitmap
 
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
         g.Dispose()
-        If oldBlank IsNot Nothing AndAlso oldBlank IsNot bgwFile Then oldBlank.Dispose()
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot blankBitmap Then oldBlank.Dispose()
     End Sub
 
     Private Sub tmrBlank_TimeOut_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrBlank_TimeOut.Tick

@@ -889,9 +889,9 @@ Public Class formLabeledProteins
         Dim MaxAbsorb As Single = CSng(nmcMaxAbsorbance.Value)
         ' Drawing goes onto a copy so gimg_bgImage_Blank stays an empty background for later
         ' curves.
-        Dim myBackupImage As Bitmap = New Bitmap(gimg_bgImage_Blank)
+        Dim chartBitmap As Bitmap = New Bitmap(gimg_bgImage_Blank)
 
-        Dim myGraphic As Graphics = Graphics.FromImage(myBackupImage)
+        Dim myGraphic As Graphics = Graphics.FromImage(chartBitmap)
         myGraphic.ResetTransform()
         myGraphic.ScaleTransform(0.001, 0.001)
         Dim myCurvePen As New Pen(Brushes.Blue)
@@ -905,12 +905,12 @@ Public Class formLabeledProteins
         Call gf_drawCurve_Absorbance(myGraphic, MaxAbsorb, myCurvePen, 30)
 
         Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = myBackupImage
+        gimg_bgImage_Chart = chartBitmap
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
         myGraphic.Dispose()
         myCurvePen.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot myBackupImage AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     Private Sub Update_Displaying(ByVal curveID As Integer)

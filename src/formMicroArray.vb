@@ -979,8 +979,8 @@ Public Class formMicroArray
         End If
         Dim maxAbsorbance As Single = Convert.ToSingle(Me.nmcMaxAbsorbance.Value)
         ' The curve is drawn on a copy of the empty axes so the axes bitmap is reused.
-        Dim bm_Width As New Bitmap(gimg_bgImage_Blank)
-        Dim gr_1 As Graphics = Graphics.FromImage(bm_Width)
+        Dim chartBitmap As New Bitmap(gimg_bgImage_Blank)
+        Dim gr_1 As Graphics = Graphics.FromImage(chartBitmap)
         gr_1.ResetTransform()
         gr_1.ScaleTransform(0.001, 0.001) ''  is Multiply by the Scale Factors
         Dim mypen_1 As New Pen(Brushes.Blue)
@@ -994,12 +994,12 @@ Public Class formMicroArray
 
         gf_drawCurve_Absorbance(gr_1, maxAbsorbance, mypen_1, 30)
         Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = bm_Width
+        gimg_bgImage_Chart = chartBitmap
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
         gr_1.Dispose()
         mypen_1.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot bm_Width AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
+        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     ''' <summary>

@@ -330,8 +330,8 @@ Public Class formProA280
     ''' gdbl_myCurveArray for the wavelength cursor.
     ''' </summary>
     Private Sub Prepare_Spectrum_Curve(ByVal curveID As Integer)
-        Dim bgwFile As New Bitmap(gimg_bgImage_Blank)
-        Dim g As Graphics = Graphics.FromImage(bgwFile)
+        Dim chartBitmap As New Bitmap(gimg_bgImage_Blank)
+        Dim g As Graphics = Graphics.FromImage(chartBitmap)
         g.ScaleTransform(0.001F, 0.001F)
         gdbl_myCurveArray = g_curveDictionary(curveID).data_1
         Using curvePen As New Pen(Color.Black)
@@ -339,7 +339,7 @@ Public Class formProA280
         End Using
 
         Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = bgwFile
+        gimg_bgImage_Chart = chartBitmap
         gimg_bgImage = gimg_bgImage_Chart
         PictureBox_Spectrum.Image = gimg_bgImage
         g.Dispose()
@@ -384,12 +384,12 @@ Public Class formProA280
     ''' this must run before redrawing at a new scale.
     ''' </summary>
     Private Sub Window_Layout()
-        Dim bgwFile As New Bitmap(PictureBox_Spectrum.Width, PictureBox_Spectrum.Height)
-        Using g As Graphics = Graphics.FromImage(bgwFile)
+        Dim blankBitmap As New Bitmap(PictureBox_Spectrum.Width, PictureBox_Spectrum.Height)
+        Using g As Graphics = Graphics.FromImage(blankBitmap)
             gf_BGW_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), False)
         End Using
         Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = bgwFile
+        gimg_bgImage_Blank = blankBitmap
         gimg_bgImage = gimg_bgImage_Blank
         PictureBox_Spectrum.Image = gimg_bgImage
         If oldBlank IsNot Nothing Then oldBlank.Dispose()
