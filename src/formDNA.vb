@@ -341,7 +341,7 @@ Public Class formDNA
         Dim strMessage As String
         Dim intIndex As Integer = gridRecord.SelectedRows(0).Index
         ' Curve number of the selected row; 0 or less means an empty placeholder row.
-        Dim countDiff As Integer = mint_Records - intIndex
+        Dim curveID As Integer = mint_Records - intIndex
 
 
         'data not selected
@@ -351,7 +351,7 @@ Public Class formDNA
             Exit Sub
         End If
 
-        If countDiff <= 0 Then Exit Sub
+        If curveID <= 0 Then Exit Sub
 
         Me.Enabled = False
         dlgMessageBoard.TopMost = True
@@ -367,7 +367,7 @@ Public Class formDNA
         filename = gf_fileSaveAs(filename, gstr_archiveFolder_Data)
 
         If filename <> "" Then
-            If gf_CurveData_To_Text(filename, countDiff) Then
+            If gf_CurveData_To_Text(filename, curveID) Then
                 gbln_measuredDataArchived = True
             End If
         End If
@@ -698,14 +698,14 @@ Public Class formDNA
         gridRecord.Columns(0).Visible = chkMultiLine.Checked
         gridRecord.Columns(1).Visible = Not chkMultiLine.Checked
         Dim intIndex As Integer = gridRecord.SelectedRows(0).Index
-        Dim diffValue As Integer = mint_Records - intIndex
+        Dim curveID As Integer = mint_Records - intIndex
 
-        If diffValue > 0 Then
+        If curveID > 0 Then
             If chkMultiLine.Checked Then
                 ' 0 is ignored in multi mode, where all checked curves are drawn.
                 Prepare_Spectrum_Curve(0)
             Else
-                Prepare_Spectrum_Curve(diffValue)
+                Prepare_Spectrum_Curve(curveID)
             End If
             gdbl_myCurveArray = g_curveDictionary(mint_Records - intIndex).data_1
         End If
@@ -807,18 +807,18 @@ Public Class formDNA
 
         Try
             Dim intIndex As Integer = gridRecord.SelectedRows(0).Index
-            Dim diffValue As Integer = mint_Records - intIndex
+            Dim curveID As Integer = mint_Records - intIndex
 
-            If diffValue > 0 Then
-                buttonExportFullData.Text = "Save Selected Spectrum (No." & diffValue.ToString & ") Data"
+            If curveID > 0 Then
+                buttonExportFullData.Text = "Save Selected Spectrum (No." & curveID.ToString & ") Data"
                 buttonExportFullData.Enabled = True
 
                 If Not chkMultiLine.Checked Then
-                    Prepare_Spectrum_Curve(diffValue)
+                    Prepare_Spectrum_Curve(curveID)
                 End If
 
                 Dim myCurveInfo As CurveInfo
-                myCurveInfo = g_curveDictionary(diffValue)
+                myCurveInfo = g_curveDictionary(curveID)
                 gdbl_myCurveArray = myCurveInfo.data_1
                 nmcWave.Value = gridRecord.Rows(intIndex).Cells(6).Value
                 ' ValueChanged fires only when the value changes, so it is called directly to
@@ -841,12 +841,12 @@ Public Class formDNA
         Window_Layout()
 
         Dim intIndex As Integer = gridRecord.SelectedRows(0).Index
-        Dim diffValue As Integer = 0
+        Dim curveID As Integer = 0
         If intIndex < mint_Records Then
-            diffValue = mint_Records - intIndex
-            Prepare_Spectrum_Curve(diffValue)
+            curveID = mint_Records - intIndex
+            Prepare_Spectrum_Curve(curveID)
             Dim myCurveInfo As CurveInfo
-            myCurveInfo = g_curveDictionary(diffValue)
+            myCurveInfo = g_curveDictionary(curveID)
             gdbl_myCurveArray = myCurveInfo.data_1
         End If
 
@@ -860,12 +860,12 @@ Public Class formDNA
         ' There is nothing to show with no records or while a blank is current.
         If Not (0 >= mint_Records OrElse g_isBlankData) Then
             Dim intIndex As Integer = gridRecord.SelectedRows(0).Index
-            Dim diffValue As Integer = mint_Records - intIndex
-            If diffValue <= 0 Then Exit Sub
+            Dim curveID As Integer = mint_Records - intIndex
+            If curveID <= 0 Then Exit Sub
 
             If gbln_viewHistory Then
                 Dim myCurveInfo3 As CurveInfo
-                myCurveInfo3 = g_curveDictionary(diffValue)
+                myCurveInfo3 = g_curveDictionary(curveID)
                 Dim baselineValue As Integer = myCurveInfo3.baseLine
                 ' A stored baseline of 0 means the curve was measured without one.
                 If baselineValue = 0 Then
@@ -878,14 +878,14 @@ Public Class formDNA
 
             Dim index_W As Integer = gf_WavelengthToPixel(CInt(nmcWave.Value))
             Dim myCurveInfo As CurveInfo
-            myCurveInfo = g_curveDictionary(diffValue)
+            myCurveInfo = g_curveDictionary(curveID)
             Dim dblTemp As Double = myCurveInfo.data_1(index_W)
             textboxAbsorbance.Text = String.Format("{0:F3}", dblTemp)
             textboxSampleID.Text = gridRecord.Rows(intIndex).Cells(3).Value
             textboxIDNumber.Text = gridRecord.Rows(intIndex).Cells(4).Value
 
             comboboxSampleType.Text = gridRecord.Rows(intIndex).Cells(5).Value
-            txtSampleTypeValue.Text = g_curveDictionary(diffValue).sampleTypeValue
+            txtSampleTypeValue.Text = g_curveDictionary(curveID).sampleTypeValue
 
             ' Writes the chosen wavelength and its absorbance back to the row, so each row keeps
             ' its own SW setting.
