@@ -382,7 +382,7 @@ Public Class formCell
         Dim col As Integer
         Dim row As Integer
         Dim j As Integer
-        Dim int_exportToText As Boolean
+        Dim bln_exportToText As Boolean
         Dim strFileName As String
         Dim objXls As Microsoft.Office.Interop.Excel.Application
         Dim strExceptionMessage As String
@@ -395,7 +395,7 @@ Public Class formCell
 
         col = gridRecord.Columns.Count
         row = mint_Records
-        int_exportToText = False
+        bln_exportToText = False
         ' Row 0 holds the headers; rows 1..row hold records, oldest first. With 3 records, j = 1
         ' reads grid row 2 (curve 1) and j = 3 reads grid row 0.
         ReDim gstr_dataForExport(row, col - 1)
@@ -411,7 +411,7 @@ Public Class formCell
         strFileName = ""
         ' Without Excel, the Excel block is skipped and the text export runs instead.
         If gbln_noExcel = True Then
-            int_exportToText = True
+            bln_exportToText = True
             GoTo ExcelExitPoint
         End If
 
@@ -440,11 +440,11 @@ Public Class formCell
             strExceptionMessage += "Click on 'OK' to save your data in txt file."
             MessageBox.Show(strExceptionMessage, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-            int_exportToText = True
+            bln_exportToText = True
         End Try
 
 ExcelExitPoint:
-        If int_exportToText = True Then
+        If bln_exportToText = True Then
             strFileName = gstr_fileNameReport & "_" & Now().ToString("yyyyMMddHHmmss") & ".txt"
             myWriter = New System.IO.StreamWriter(strFileName)
 

@@ -380,7 +380,7 @@ Public Class formDiagnostics
             Exit Sub
         End If
 
-        Dim intResult As Boolean = False
+        Dim blnClearConfirmed As Boolean = False
         Dim sg_MessageBoxTitle, sg_MessageBoxMessage As String
         Dim sg_Answer As String
 
@@ -394,7 +394,7 @@ Public Class formDiagnostics
         ' first, clear without exporting, or cancel.
         If gbln_measuredDataArchived = True AndAlso gbln_graphicArchived = False Then
             If MessageBox.Show(sg_MessageBoxTitle, gstr_modelNumber, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                intResult = True
+                blnClearConfirmed = True
             End If
         Else
             sg_Answer = MessageBox.Show(sg_MessageBoxMessage, gstr_modelNumber, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
@@ -403,19 +403,19 @@ Public Class formDiagnostics
 
                 Case vbYes
                     buttonReport_Click(sender, e)
-                    intResult = True
+                    blnClearConfirmed = True
                 Case vbNo
-                    intResult = True
+                    blnClearConfirmed = True
                 Case vbCancel
-                    intResult = False
+                    blnClearConfirmed = False
             End Select
         End If
 
-        If intResult Then
+        If blnClearConfirmed Then
             Call Form_Cleaning()
 
             buttonMeasure.Enabled = True
-            intResult = False
+            blnClearConfirmed = False
 
         End If
 
