@@ -101,7 +101,7 @@ Public Class dlgSystemConfiguration
             ' Slot 0 holds the control version, and Validation forbids 0 there, so a zero means
             ' the memory holds no configuration. If the array is missing or empty, reading it
             ' throws and erasing stays disabled.
-            bln_isOnline = CBool(0 = gdbl_memoryUSB(0))
+            bln_isOnline = (0 = gdbl_memoryUSB(0))
             If bln_isOnline Then
                 btnEraseUSB.Enabled = False
                 OK_Button.Enabled = True
@@ -316,14 +316,14 @@ Public Class dlgSystemConfiguration
             gdbl_memoryUSB(44) = System.Convert.ToDouble(str_version(2))
 
             g_systemConfiguration.dateManufactured = Me.dtpDateManufactured.Value  'USB[45 to 47]
-            gdbl_memoryUSB(45) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Year.ToString())
-            gdbl_memoryUSB(46) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Month.ToString())
-            gdbl_memoryUSB(47) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Day.ToString())
+            gdbl_memoryUSB(45) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Year)
+            gdbl_memoryUSB(46) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Month)
+            gdbl_memoryUSB(47) = System.Convert.ToDouble(g_systemConfiguration.dateManufactured.Day)
 
             g_systemConfiguration.dateCalibrated = Me.dtpDateCalibrated.Value  'USB[48 to 50] 
-            gdbl_memoryUSB(48) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Year.ToString())
-            gdbl_memoryUSB(49) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Month.ToString())
-            gdbl_memoryUSB(50) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Day.ToString())
+            gdbl_memoryUSB(48) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Year)
+            gdbl_memoryUSB(49) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Month)
+            gdbl_memoryUSB(50) = System.Convert.ToDouble(g_systemConfiguration.dateCalibrated.Day)
 
             g_systemConfiguration.integrationTime360 = Convert.ToInt32(Me.txtIntegrationTime360.Text)   'USB[51]
             gdbl_memoryUSB(51) = System.Convert.ToDouble(g_systemConfiguration.integrationTime360)

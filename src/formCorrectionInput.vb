@@ -22,11 +22,11 @@ Public Class formCorrectionInput
 
             If textboxRatio1.Text = textboxRatio2.Text And textboxTime1.Text = textboxTime2.Text Then
                 msg = "" & vbCr & vbTab & "Please chek the values entered are correct."
-                msg = msg & vbCr & vbCr & vbCr & vbTab & textboxRatio1.Text.ToString & "-" & textboxTime1.Text.ToString
+                msg = msg & vbCr & vbCr & vbCr & vbTab & textboxRatio1.Text & "-" & textboxTime1.Text
 
                 ' This is set before the Yes/No prompt, so it holds the entered code even when the
                 ' user answers No.
-                CCE_No = textboxRatio1.Text.ToString & "-" & textboxTime1.Text.ToString
+                CCE_No = textboxRatio1.Text & "-" & textboxTime1.Text
 
                 ret = MessageBox.Show(msg, gstr_modelNumber, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If ret = vbYes Then

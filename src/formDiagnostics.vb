@@ -1275,11 +1275,11 @@ Public Class formDiagnostics
                 .Rows.Item(0).Cells(0).Value = "CCE-" + gstr_diagnosticType
 
                 If gstr_diagnosticType = "Calibration" Then
-                    .Rows.Item(0).Cells(1).Value = String.Format("{0:F4}", (1)).ToString()
-                    .Rows.Item(0).Cells(2).Value = String.Format("{0:F4}", (1)).ToString()
+                    .Rows.Item(0).Cells(1).Value = String.Format("{0:F4}", (1))
+                    .Rows.Item(0).Cells(2).Value = String.Format("{0:F4}", (1))
                 Else
-                    .Rows.Item(0).Cells(1).Value = String.Format("{0:F4}", gsng_calculatedCCE_10mm).ToString()
-                    .Rows.Item(0).Cells(2).Value = String.Format("{0:F4}", gsng_calculatedCCE_02mm).ToString()
+                    .Rows.Item(0).Cells(1).Value = String.Format("{0:F4}", gsng_calculatedCCE_10mm)
+                    .Rows.Item(0).Cells(2).Value = String.Format("{0:F4}", gsng_calculatedCCE_02mm)
                 End If
 
                 istartIndex = 1
@@ -1290,8 +1290,8 @@ Public Class formDiagnostics
 
             .Rows.Add()
             .Rows.Item(0 + istartIndex).Cells(0).Value = "Target"
-            .Rows.Item(0 + istartIndex).Cells(1).Value = String.Format("{0:F4}", (msng_Target10mm)).ToString()
-            .Rows.Item(0 + istartIndex).Cells(2).Value = String.Format("{0:F4}", (msng_Target02mm)).ToString()
+            .Rows.Item(0 + istartIndex).Cells(1).Value = String.Format("{0:F4}", (msng_Target10mm))
+            .Rows.Item(0 + istartIndex).Cells(2).Value = String.Format("{0:F4}", (msng_Target02mm))
             .Rows.Add()
             .Rows.Item(1 + istartIndex).Cells(0).Value = "Current"
             .Rows.Add()
@@ -1380,8 +1380,8 @@ Public Class formDiagnostics
                 msng_CCE02mm = gsng_calculatedCCE_02mm
             End If
 
-            gridSummary.Rows(0).Cells(1).Value = String.Format("{0:F4}", msng_CCE10mm).ToString()
-            gridSummary.Rows(0).Cells(2).Value = String.Format("{0:F4}", msng_CCE02mm).ToString()
+            gridSummary.Rows(0).Cells(1).Value = String.Format("{0:F4}", msng_CCE10mm)
+            gridSummary.Rows(0).Cells(2).Value = String.Format("{0:F4}", msng_CCE02mm)
 
             ' The combo box is placed over the label column, one row below the top of the grid.
             cboMeasureType.Width = gridSummary.Rows(1).Cells(0).Size.Width - 1

@@ -38,7 +38,7 @@ Module moduleFunction
         numSpectrometers = wrapper.openAllSpectrometers()
         ' Only device 0 is read from. wrapper_getSpectrum below ends the program if its serial
         ' number differs from g_detectorConnected.
-        If CBool(numSpectrometers > 0) Then
+        If numSpectrometers > 0 Then
             'Update the average and/or boxcar the number of data in case that 
             'more than one scan
             wrapper_getSpectrum(wrapper.getMinimumIntegrationTime(0), 0, 3)
@@ -609,7 +609,7 @@ Module moduleFunction
             End If
 
             'Draw the value of y-ruler
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 strTextData = CStr(iCount * 1000)
             Else
                 'Exception: when Count = 0, get strTextData = "0", otherwise "0.0".
@@ -642,9 +642,9 @@ Module moduleFunction
             ' Text positions are in plain pixels, divided by intScale, because TextRenderer does
             ' not apply the Graphics scale transform.
             ptScrool.Y = y2 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 iCount = iCount + 10
             Else
                 iCount = iCount + 1
@@ -670,7 +670,7 @@ Module moduleFunction
             x2 = (msng_frameEdge + msng_drawingWidth * msng_marginLeft) * intScale
             objPicture.DrawLine(myPen, y1, y2, x2, x1)
 
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 strTextData = CStr(sngMaxAbsorbance * 1000)
             Else
                 strTextData = Format(sngMaxAbsorbance, "#0.0")
@@ -692,7 +692,7 @@ Module moduleFunction
             End If
 
             ptScrool.Y = y2 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
         End If
 
         'When the maxwave of the graph is greater than 10, the grid spacing is a multiple of 10 derived from the range.
@@ -737,7 +737,7 @@ Module moduleFunction
 
 
         ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + 12.55
-        TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+        TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
         'Set the first integer value for x-ruler.
         intLabel = 1
@@ -778,7 +778,7 @@ Module moduleFunction
             End If
 
             ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + 12.55
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
             intLabel = intLabel + 1
         Loop
@@ -805,7 +805,7 @@ Module moduleFunction
             End If
 
             ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + 12.55
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
         End If
 
         'Print the title of x-axis
@@ -1440,7 +1440,7 @@ ErrorHandler:
 
             'Draw the value of y-ruler
             'If sngMaxAbsorbance = 70 then the strTextData = (Count * 1000), otherwise, the strTextData = Count * sngRangeValue"
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 strTextData = CStr(iCount * 1000)
             Else
                 strTextData = Format((iCount * sngRangeValue), "#0.0")
@@ -1465,11 +1465,11 @@ ErrorHandler:
             End If
 
             ptScrool.Y = y2 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
 
             ' If sngMaxAbsorbance = 70 then the Count = Count + 10, otherwise, the Count = Count + 1
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 iCount = iCount + 10
             Else
                 iCount = iCount + 1
@@ -1496,7 +1496,7 @@ ErrorHandler:
             objPicture.DrawLine(myPen, y1, y2, x2, x1)      'Draw small short line
 
             'If sngMaxAbsorbance = 70 then the strTextData = (sngMaxAbsorbance * 1000), otherwise, the strTextData = sngMaxAbsorbance"
-            If flagStandard And CBool(sngMaxAbsorbance = 70) Then
+            If flagStandard And sngMaxAbsorbance = 70 Then
                 strTextData = CStr(sngMaxAbsorbance * 1000)
             Else
                 strTextData = Format(sngMaxAbsorbance, "#0.0")
@@ -1521,7 +1521,7 @@ ErrorHandler:
             End If
 
             ptScrool.Y = y2 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
         End If
 
         'Print a frame line at the bottom of y-ruler
@@ -1570,7 +1570,7 @@ ErrorHandler:
         End If
 
         ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom - sngOffsetY) + 10
-        TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+        TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
         'Set the first integer value for x-ruler.
         intLabel = 1
@@ -1611,7 +1611,7 @@ ErrorHandler:
             ' Regular x labels are printed only from 350 up. Lower positions get the fixed labels
             ' drawn in the loop below.
             If (intStart + intLabel * sngSpacingValue >= 350) Then
-                TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+                TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
             End If
 
             intLabel = intLabel + 1
@@ -1641,7 +1641,7 @@ ErrorHandler:
             End If
 
             ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom - sngOffsetY) + 10
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
             k = k + 1
         Loop Until k > 2
@@ -1799,7 +1799,7 @@ ErrorHandler:
             End If
 
             ptScrool.Y = y2 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
         Next
 
@@ -1839,7 +1839,7 @@ ErrorHandler:
         End If
 
         ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + 12.55
-        TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+        TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
         'Set the first integer value for x-ruler.
         intLabel = 1
@@ -1880,7 +1880,7 @@ ErrorHandler:
             End If
 
             ptScrool.Y = msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + 12.55
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
 
             intLabel = intLabel + 1
         Loop
@@ -2069,7 +2069,7 @@ ErrorHandler:
             Loop
 
             ptScrool.X = x1 / intScale - 26
-            If (CBool(sngRuler < 0)) Then
+            If (sngRuler < 0) Then
                 ptScrool.X = x1 / intScale - 30
             ElseIf sngRuler = 0 Then
                 strTextData = "0.00"
@@ -2081,7 +2081,7 @@ ErrorHandler:
             objPicture.DrawLine(myPen, x1, y1, x2, y2)
 
             ptScrool.Y = y1 / intScale - 5
-            TextRenderer.DrawText(objPicture, CStr(strTextData), fontText, ptScrool, Color.Black)
+            TextRenderer.DrawText(objPicture, strTextData, fontText, ptScrool, Color.Black)
         Next
 
         'Draw a vertical line
