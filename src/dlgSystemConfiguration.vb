@@ -90,7 +90,7 @@ Public Class dlgSystemConfiguration
 
     Private Sub dlgSystemConfiguration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sng_defaultTarget As Single
-        Dim bln_isOnline = False
+        Dim bln_isMemoryEmpty = False
 
         mbln_isEditEnabled = False
 
@@ -101,8 +101,8 @@ Public Class dlgSystemConfiguration
             ' Slot 0 holds the control version, and Validation forbids 0 there, so a zero means
             ' the memory holds no configuration. If the array is missing or empty, reading it
             ' throws and erasing stays disabled.
-            bln_isOnline = (0 = gdbl_memoryUSB(0))
-            If bln_isOnline Then
+            bln_isMemoryEmpty = (0 = gdbl_memoryUSB(0))
+            If bln_isMemoryEmpty Then
                 btnEraseUSB.Enabled = False
                 OK_Button.Enabled = True
             Else
