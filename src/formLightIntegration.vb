@@ -869,7 +869,7 @@ Public Class formLightIntegration
         ' gridRecord.Columns.Count -> return number of columns
         ' gridRecord.Rows(0).Cells(*).Value -> return the value of a certain column in the 0 row. 
 
-        intColumn = gridRecord.Columns.Count  ' [DataGridCollection].Count
+        intColumn = gridRecord.Columns.Count  ' DataGridViewColumnCollection.Count
         intRow = intNumberOfMeasurement
         ' Row 0 holds the column headers and rows 1 to intRow hold the measurements.
         ReDim gstr_dataForExport(intRow, intColumn - 1)

@@ -435,7 +435,7 @@ Module moduleFunction
         wrapper.getSpectrum(0)
 
         ' This lamp-on read at the minimum time with averaging 0 comes before the lamp-off wait,
-        ' so its pixels are replaced by the dark read at 397.
+        ' so its pixels are replaced by the dark read below.
         wrapper_getSpectrum(wrapper.getMinimumIntegrationTime(0), 0, 0)
         ' Turn the lamp off
         wrapper.setStrobeEnable(0, 0)
