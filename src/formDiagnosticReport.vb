@@ -30,47 +30,47 @@ Public Class formDiagnosticReport
     ''' checked without Trim, so a blank-only model passes. The tester name is not required.
     ''' </summary>
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        Dim sProductModel As String
+        Dim sWarning As String
         If cboProductModel.Text = "" Then
-            sProductModel = "Plaease select a product model for this report,"
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease select a product model for this report,"
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
         If (txtCCE.Text.Trim = "") Then
-            sProductModel = "Plaease enter this product's CCE number."
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease enter this product's CCE number."
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtCCE.Select()
             Exit Sub
         End If
 
         If (txtDetectorSN.Text.Trim = "") Then
-            sProductModel = "Plaease enter this Detector's serial number."
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease enter this Detector's serial number."
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtDetectorSN.Select()
             txtDetectorSN.SelectAll()
             Exit Sub
         End If
 
         If (txtProductSN.Text.Trim = "") Then
-            sProductModel = "Plaease enter this product's serial number."
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease enter this product's serial number."
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtProductSN.Select()
             txtProductSN.SelectAll()
             Exit Sub
         End If
 
         If (txtSoftwareVersion.Text.Trim = "") Then
-            sProductModel = "Plaease enter the Software Version."
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease enter the Software Version."
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtSoftwareVersion.Select()
             txtSoftwareVersion.SelectAll()
             Exit Sub
         End If
 
         If (txtTestDate.Text.Trim = "") Then
-            sProductModel = "Plaease enter the Test Date."
-            MessageBox.Show(sProductModel, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            sWarning = "Plaease enter the Test Date."
+            MessageBox.Show(sWarning, gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtTestDate.Select()
             txtTestDate.SelectAll()
             Exit Sub

@@ -280,8 +280,8 @@ Public Class formHistoryCurves
         gridList_FileNames.Rows.Clear() 'remove all of the previous record in the grid
         chkSelectAll.Checked = False
         lblNumberFiles.Text = CStr(0)
-        Dim sDate As String
-        Dim sTestDate As String
+        Dim sExtension As String
+        Dim sFileName As String
         Dim sPath As String = cboUSB_List.Text
         ' The " (Current)" marker is display text only and must be removed to get the folder name
         ' back.
@@ -289,16 +289,16 @@ Public Class formHistoryCurves
         sPath = gstr_archiveFolder_Data & "\" & sPath & "\"
         ' Taken in name order (the timestamp), so that inserting each at the top lists the newest first.
         For Each sFile As String In My.Computer.FileSystem.GetFiles(sPath).OrderBy(Function(name) name, StringComparer.Ordinal)
-            sDate = Path.GetExtension(sFile)
-            If sDate = m_extension Then
+            sExtension = Path.GetExtension(sFile)
+            If sExtension = m_extension Then
                 'read all of the file, check if the date of the file is within the range of date time from
                 'and we have to check if the file is a real file not a html code file
-                sTestDate = Path.GetFileName(sFile)
+                sFileName = Path.GetFileName(sFile)
                 ' Only files whose name has "5" as its 15th character are listed, the first 14
                 ' being the timestamp yyyyMMddHHmmss. Mid gives "" for a shorter name.
-                If Mid(sTestDate, 15, 1) = "5" Then
+                If Mid(sFileName, 15, 1) = "5" Then
                     'if the date time of the file name is within range
-                    If Compare_Date(sTestDate) = True Then
+                    If Compare_Date(sFileName) = True Then
                         'insert at the first line of the list control
                         gridList_FileNames.Rows.Insert(0)
                         ' The hidden column 2 keeps the full path that btnOpen_Click reads. Column
