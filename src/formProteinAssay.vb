@@ -646,7 +646,7 @@ Public Class formProteinAssay
 
         Dim FSrStream As StreamWriter
         Dim strFilename As String
-        Dim flag As Boolean
+        Dim blnExportToText As Boolean
         Dim msg As String
 
         Dim line As String
@@ -678,10 +678,10 @@ Public Class formProteinAssay
         Next intRow
 
         strFilename = ""
-        flag = False
+        blnExportToText = False
         ' Without Excel, results go straight to the text file.
         If gbln_noExcel Then
-            flag = True
+            blnExportToText = True
         Else
             Dim xlApp As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
             Try
@@ -708,10 +708,10 @@ Public Class formProteinAssay
                 msg &= "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " + vbCr
                 msg &= vbCrLf + "Click on 'OK' to save your data in txt file."
                 MessageBox.Show(msg, gstr_modelNumber, MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
-                flag = True
+                blnExportToText = True
             End Try
         End If
-        If flag Then
+        If blnExportToText Then
             strFilename = gstr_fileNameReport + "_" + Now.ToString("yyyyMMddHHmmss") + ".txt"
             FSrStream = New StreamWriter(strFilename)
             For i = 0 To intRowValue
