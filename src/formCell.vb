@@ -669,11 +669,7 @@ ExcelExitPoint:
         Dim myCurveInfo As CurveInfo = g_curveDictionary.Item(curveID)
         gdbl_myCurveArray = myCurveInfo.data_1
         gf_drawCurve_Absorbance(tempGraphics, float_maxAbsorbance, myPen1, 30)
-        Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = tempImage
-        gimg_bgImage = gimg_bgImage_Chart
-        PictureBox_Spectrum.Image = gimg_bgImage
-        If oldChart IsNot Nothing AndAlso oldChart IsNot tempImage Then oldChart.Dispose()
+        gf_Show_Chart(PictureBox_Spectrum, tempImage)
         tempGraphics.Dispose()
         myPen1.Dispose()
     End Sub
@@ -722,11 +718,7 @@ ExcelExitPoint:
         If g_MyWindow.MinWave <> 0 Then gf_BGW_Absorbance(tempGraphics, nmcMaxAbsorbance.Value, False)
         tempGraphics.Dispose()
 
-        Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = tempImage
-        gimg_bgImage = gimg_bgImage_Blank
-        PictureBox_Spectrum.Image = gimg_bgImage
-        If oldBlank IsNot Nothing AndAlso oldBlank IsNot tempImage Then oldBlank.Dispose()
+        gf_Show_Blank(PictureBox_Spectrum, tempImage)
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

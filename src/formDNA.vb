@@ -1107,13 +1107,9 @@ Public Class formDNA
             gf_drawCurve_Absorbance(g, absorbanceMaxValue, myPen, 30)
         End If
 
-        Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = chartBitmap
-        gimg_bgImage = gimg_bgImage_Chart
-        PictureBox_Spectrum.Image = gimg_bgImage
+        gf_Show_Chart(PictureBox_Spectrum, chartBitmap)
         g.Dispose()
         myPen.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
     ''' <summary>
     ''' Fills row 0 from curve curveID, so the caller must insert the new row at index 0 first.
@@ -1200,13 +1196,8 @@ Public Class formDNA
             gf_BGW_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), False)
         End If
 
-        Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = blankBitmap
-
-        gimg_bgImage = gimg_bgImage_Blank
-        PictureBox_Spectrum.Image = gimg_bgImage
+        gf_Show_Blank(PictureBox_Spectrum, blankBitmap)
         g.Dispose()
-        If oldBlank IsNot Nothing AndAlso oldBlank IsNot blankBitmap Then oldBlank.Dispose()
     End Sub
 
     Private Sub tmrBlank_TimeOut_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrBlank_TimeOut.Tick

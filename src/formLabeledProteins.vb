@@ -904,13 +904,9 @@ Public Class formLabeledProteins
 
         Call gf_drawCurve_Absorbance(myGraphic, MaxAbsorb, myCurvePen, 30)
 
-        Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = chartBitmap
-        gimg_bgImage = gimg_bgImage_Chart
-        PictureBox_Spectrum.Image = gimg_bgImage
+        gf_Show_Chart(PictureBox_Spectrum, chartBitmap)
         myGraphic.Dispose()
         myCurvePen.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     Private Sub Update_Displaying(ByVal curveID As Integer)
@@ -1019,11 +1015,7 @@ Public Class formLabeledProteins
             gf_BGW_Absorbance(g_bg, CSng(nmcMaxAbsorbance.Value), False)
         End If
         g_bg.Dispose()
-        Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = bmp_bg
-        gimg_bgImage = gimg_bgImage_Blank
-        PictureBox_Spectrum.Image = gimg_bgImage
-        If oldBlank IsNot Nothing AndAlso oldBlank IsNot bmp_bg Then oldBlank.Dispose()
+        gf_Show_Blank(PictureBox_Spectrum, bmp_bg)
     End Sub
 
 

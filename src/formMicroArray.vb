@@ -993,13 +993,9 @@ Public Class formMicroArray
         gdbl_myCurveArray = g_curve.data_1
 
         gf_drawCurve_Absorbance(gr_1, maxAbsorbance, mypen_1, 30)
-        Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = chartBitmap
-        gimg_bgImage = gimg_bgImage_Chart
-        PictureBox_Spectrum.Image = gimg_bgImage
+        gf_Show_Chart(PictureBox_Spectrum, chartBitmap)
         gr_1.Dispose()
         mypen_1.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot chartBitmap AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     ''' <summary>
@@ -1136,11 +1132,7 @@ Public Class formMicroArray
         End If
         g_0.Dispose()
 
-        Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = box
-        gimg_bgImage = gimg_bgImage_Blank
-        PictureBox_Spectrum.Image = gimg_bgImage
-        If oldBlank IsNot Nothing AndAlso oldBlank IsNot box Then oldBlank.Dispose()
+        gf_Show_Blank(PictureBox_Spectrum, box)
     End Sub
 
     Private Sub bgwMoveBack_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwMoveBack.RunWorkerCompleted

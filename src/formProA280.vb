@@ -338,12 +338,8 @@ Public Class formProA280
             gf_drawCurve_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), curvePen, 30)
         End Using
 
-        Dim oldChart As Image = gimg_bgImage_Chart
-        gimg_bgImage_Chart = chartBitmap
-        gimg_bgImage = gimg_bgImage_Chart
-        PictureBox_Spectrum.Image = gimg_bgImage
+        gf_Show_Chart(PictureBox_Spectrum, chartBitmap)
         g.Dispose()
-        If oldChart IsNot Nothing AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
     End Sub
 
     ''' <summary>
@@ -388,11 +384,7 @@ Public Class formProA280
         Using g As Graphics = Graphics.FromImage(blankBitmap)
             gf_BGW_Absorbance(g, CType(nmcMaxAbsorbance.Value, Single), False)
         End Using
-        Dim oldBlank As Image = gimg_bgImage_Blank
-        gimg_bgImage_Blank = blankBitmap
-        gimg_bgImage = gimg_bgImage_Blank
-        PictureBox_Spectrum.Image = gimg_bgImage
-        If oldBlank IsNot Nothing Then oldBlank.Dispose()
+        gf_Show_Blank(PictureBox_Spectrum, blankBitmap)
     End Sub
 
 End Class

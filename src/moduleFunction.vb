@@ -2738,6 +2738,29 @@ ErrorHandler:
 
     End Function
 
+    ''' <summary>
+    ''' Shows a newly drawn chart (a copy of the blank axes with curves) and releases the chart it
+    ''' replaces; the blank axes are kept.
+    ''' </summary>
+    Sub gf_Show_Chart(ByVal picture As PictureBox, ByVal chart As Image)
+        Dim oldChart As Image = gimg_bgImage_Chart
+        gimg_bgImage_Chart = chart
+        gimg_bgImage = gimg_bgImage_Chart
+        picture.Image = gimg_bgImage
+        If oldChart IsNot Nothing AndAlso oldChart IsNot chart AndAlso oldChart IsNot gimg_bgImage_Blank Then oldChart.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Shows newly drawn blank axes and releases the ones they replace.
+    ''' </summary>
+    Sub gf_Show_Blank(ByVal picture As PictureBox, ByVal blank As Image)
+        Dim oldBlank As Image = gimg_bgImage_Blank
+        gimg_bgImage_Blank = blank
+        gimg_bgImage = gimg_bgImage_Blank
+        picture.Image = gimg_bgImage
+        If oldBlank IsNot Nothing AndAlso oldBlank IsNot blank Then oldBlank.Dispose()
+    End Sub
+
     Function gf_Get_MaxAbsorbance(numRecord As Integer, ByVal data() As Double) As Double
         Dim startPixel As Integer
         Dim endPixel As Integer
