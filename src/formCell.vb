@@ -429,11 +429,7 @@ Public Class formCell
             objXls = Nothing
 
         Catch ex
-            If objXls IsNot Nothing Then
-                objXls.DisplayAlerts = False
-                objXls.Quit()
-                objXls = Nothing
-            End If
+            gf_Quit_Excel(objXls)
             strExceptionMessage = "Error was occured when export data to Excel." & vbCr
             strExceptionMessage += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
             strExceptionMessage += vbCrLf

@@ -623,10 +623,7 @@ Public Class formDNA
 
                 objExcel = Nothing
             Catch ex As Exception
-                If objExcel IsNot Nothing Then
-                    objExcel.DisplayAlerts = False
-                    objExcel.Quit()
-                End If
+                gf_Quit_Excel(objExcel)
                 Dim strMsg_1 As String = "Error was occured when export data to Excel." & vbCr & _
                 "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr & vbCrLf & _
                 "Click on 'OK' to save your data in txt file."

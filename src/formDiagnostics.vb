@@ -631,10 +631,7 @@ Public Class formDiagnostics
                 obj_Report = Nothing
 
             Catch ex As Exception
-                If obj_Report IsNot Nothing Then
-                    obj_Report.DisplayAlerts = False
-                    obj_Report.Quit()
-                End If
+                gf_Quit_Excel(obj_Report)
 
                 Dim sg_ErrorInfo As String
 

@@ -501,10 +501,7 @@ Public Class formLabeledProteins
                 xlApp.Visible = True
                 xlApp = Nothing
             Catch ex As Exception
-                If xlApp IsNot Nothing Then
-                    xlApp.DisplayAlerts = False
-                    xlApp.Quit()
-                End If
+                gf_Quit_Excel(xlApp)
                 Dim str_ExcelNotOK As String = "Error was occured when export data to Excel." & Chr(13)
                 str_ExcelNotOK += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & Chr(13)
                 str_ExcelNotOK += Chr(13) & Chr(10)

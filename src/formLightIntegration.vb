@@ -908,10 +908,7 @@ Public Class formLightIntegration
                 myExcel.Visible = True
                 myExcel = Nothing
             Catch ex As Exception
-                If myExcel IsNot Nothing Then
-                    myExcel.DisplayAlerts = False
-                    myExcel.Quit()
-                End If
+                gf_Quit_Excel(myExcel)
                 Dim alarminfo As String
                 alarminfo = "Error was occured when export data to Excel." + Chr(13)
                 alarminfo = alarminfo + "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " + Chr(13)

@@ -565,10 +565,7 @@ Public Class formMicroArray
                 oXLApp.Visible = True
                 oXLApp = Nothing
             Catch ex As Exception
-                If oXLApp IsNot Nothing Then
-                    oXLApp.DisplayAlerts = False
-                    oXLApp.Quit()
-                End If
+                gf_Quit_Excel(oXLApp)
                 Dim message As String = "Error was occured when export data to Excel." & vbCr
                 message += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
                 message += vbCrLf

@@ -700,10 +700,7 @@ Public Class formProteinAssay
                     xlApp = Nothing
                 End With
             Catch ex As Exception
-                If xlApp IsNot Nothing Then
-                    xlApp.DisplayAlerts = False
-                    xlApp.Quit()
-                End If
+                gf_Quit_Excel(xlApp)
                 msg = "Error was occured when export data to Excel." + vbCr
                 msg &= "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " + vbCr
                 msg &= vbCrLf + "Click on 'OK' to save your data in txt file."

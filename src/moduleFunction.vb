@@ -1118,6 +1118,15 @@ ErrorHandler:
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Quits an Excel that a failed export left open and hidden, without asking to save.
+    ''' </summary>
+    Sub gf_Quit_Excel(ByVal excelApp As Excel.Application)
+        If excelApp Is Nothing Then Exit Sub
+        excelApp.DisplayAlerts = False
+        excelApp.Quit()
+    End Sub
+
     ' --------------------------------------------------------------------------------
     Sub gf_Export_To_Excel(ByVal intColumns As Integer, ByVal intRows As Integer)
         ' --------------------------------------------------------------------------------
@@ -2956,10 +2965,7 @@ ErrorHandler:
             gf_CurveData_To_Excel = True
 
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            End If
+            gf_Quit_Excel(oExcel)
             Dim strErrorMessage As String = "Error was occured when export data to Excel." & vbCr
             strErrorMessage += "You may need to reinstall and/or update Microsoft Excel, Or contact your system administrator. " & vbCr
             strErrorMessage += vbCrLf
