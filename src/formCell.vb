@@ -354,13 +354,14 @@ Public Class formCell
 
         If mdbl_maxAbsorbanceValue < dbl_absorbance1 Then mdbl_maxAbsorbanceValue = dbl_absorbance1
         ' The peak is capped at the spin box maximum. A peak under 5 sets the scale to 5, which
-        ' raises ValueChanged only if the value actually changes. Otherwise the scale is kept and
-        ' the handler is called directly to redraw.
+        ' raises ValueChanged only if the value actually changes. Otherwise the scale is set to the
+        ' peak and the handler is called directly to redraw.
         If dbl_absorbance1 > nmcMaxAbsorbance.Maximum Then dbl_absorbance1 = CType(nmcMaxAbsorbance.Maximum, Double)
 
         If dbl_absorbance1 < 5 Then
             nmcMaxAbsorbance.Value = 5
         Else
+            nmcMaxAbsorbance.Value = dbl_absorbance1
             nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
 
@@ -447,9 +448,8 @@ ExcelExitPoint:
             sLine = ""
             For j = 0 To row
                 sLine = ""
-                ' Only the first five columns are written, up to Absorbance - 1. Abs 600 nm and
-                ' Time are left out, and every line ends with a comma.
-                For i As Integer = 0 To col - 2 - 1
+                ' Every column is written, and every line ends with a comma.
+                For i As Integer = 0 To col - 1
                     sLine = sLine & gstr_dataForExport(j, i).ToString & ","
                 Next i
                 myWriter.WriteLine(sLine)

@@ -438,11 +438,12 @@ Public Class formLabeledProteins
         Call Update_Displaying(mint_Records)
         gridRecord.Rows.Item(0).Selected = True
         ' The ceiling is capped at the control's Maximum of 500. Below 5 the scale is set to 5;
-        ' otherwise the handler is called directly to redraw with the current scale.
+        ' otherwise it is set to the ceiling and the handler is called directly to redraw.
         If p_Absorb > nmcMaxAbsorbance.Maximum Then p_Absorb = nmcMaxAbsorbance.Maximum
         If p_Absorb < 5 Then
             nmcMaxAbsorbance.Value = 5
         Else
+            nmcMaxAbsorbance.Value = p_Absorb
             nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
         gbln_graphicArchived = False
@@ -518,7 +519,7 @@ Public Class formLabeledProteins
             Dim txtLine As String = ""
             For iRowNo = 0 To iRowCount
                 txtLine = ""
-                For iColNo = 0 To iColCount - 2 - 1
+                For iColNo = 0 To iColCount - 1
                     txtLine += gstr_dataForExport(iRowNo, iColNo).ToString & ","
                 Next
                 textFile__1.WriteLine(txtLine)

@@ -487,10 +487,11 @@ Public Class formMicroArray
             m_scaleMax = Me.nmcMaxAbsorbance.Maximum
         End If
         ' Below 5 the axis is set to 5, which raises ValueChanged only if the value changes.
-        ' Otherwise the handler is called directly to redraw.
+        ' Otherwise the axis is set to m_scaleMax and the handler is called directly to redraw.
         If m_scaleMax < 5 Then
             Me.nmcMaxAbsorbance.Value = 5
         Else
+            Me.nmcMaxAbsorbance.Value = m_scaleMax
             nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
         gbln_graphicArchived = False
@@ -581,7 +582,7 @@ Public Class formMicroArray
             Dim strLine As String = ""
             For i As Integer = 0 To cntNumber
                 strLine = ""
-                For idx_column = 0 To cntColumn - 2 - 1
+                For idx_column = 0 To cntColumn - 1
                     strLine = strLine & gstr_dataForExport(i, idx_column).ToString & ","
                 Next
                 objStreamWriter.WriteLine(strLine)

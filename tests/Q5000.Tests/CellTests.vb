@@ -24,13 +24,20 @@ Public Class CellTests
 
         mForm.gridRecord.CurrentCell = mForm.gridRecord.Rows(1).Cells(1)
         Assert.Equal("0.410", mForm.txtAbsorbance1.Text)
+
+        ' A curve above 5 lifts the axis over its top, about 1.6 x 5 at 600 nm.
+        mForm.nmcWave.Value = 600
+        Measure(40)
+        Dim reading As Double = CDbl(mForm.txtAbsorbance1.Text)
+        Assert.InRange(reading, 5.0, 500.0)
+        Assert.InRange(CDbl(mForm.nmcMaxAbsorbance.Value), reading, reading + 1)
     End Sub
 
     <Fact>
     Public Sub TheTableAndTheGraphAreExported()
         Dim exported As String() = MeasureAndExport()
         Assert.Contains(String.Join(vbTab, {"1", "My Sample", "1", "600", "0.205", "0.205"}), exported(0))
-        Assert.Contains(vbLf & "1,My Sample,1,600,0.205," & vbLf, exported(1))
+        Assert.Contains(TextOfFirstRecord(exported(0)), exported(1).Replace(vbCr, ""))
         Assert.StartsWith("imgCellCulture_", exported(2))
     End Sub
 

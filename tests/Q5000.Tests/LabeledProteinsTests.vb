@@ -28,6 +28,8 @@ Public Class LabeledProteinsTests
         ' A high drop is read on 0.2 mm and times 50: 16 x 0.980 = 15.68.
         Measure(40)
         Assert.Equal(15.68, CDbl(mForm.textboxAbsorbance280.Text), 2)
+        ' The axis follows the curve's top, 80 x 0.980 = 78.4 at 600 nm, to 79.
+        Assert.Equal(79D, mForm.nmcMaxAbsorbance.Value)
     End Sub
 
     <Fact>
@@ -38,6 +40,7 @@ Public Class LabeledProteinsTests
         Assert.Contains(String.Join(vbTab, {"0.410", "TestDye", "550", "0.820"}), exported(0))
         Assert.Contains(vbLf & "1,My Sample,1,1Abs=1mg/ml,280,0.410,0.820,0.410,", exported(1))
         Assert.Contains(",0.410,TestDye,550,0.820,", exported(1))
+        Assert.Contains(TextOfFirstRecord(exported(0)), exported(1).Replace(vbCr, ""))
         Assert.StartsWith("imgLabeledProteins_", exported(2))
     End Sub
 

@@ -141,6 +141,14 @@ Public MustInherit Class MeasurementTests
     ''' The row's cells but the time, joined by "|". Ratios and dye concentrations, which carry the
     ''' counts' last digit further, are given to two decimals: the columns named in twoDecimals.
     ''' </summary>
+    ''' <summary>
+    ''' The sheet's row of record 1 as the text report writes it: every column, each followed by a comma.
+    ''' </summary>
+    Protected Shared Function TextOfFirstRecord(ByVal sheet As String) As String
+        Dim line As String = sheet.Replace(vbCr, "").Split(CChar(vbLf)).First(Function(l) l.StartsWith("1" & vbTab & "My Sample"))
+        Return vbLf & line.Replace(vbTab, ",") & ","
+    End Function
+
     Protected Shared Function Row(ByVal grid As DataGridView, ByVal index As Integer, ByVal ParamArray twoDecimals() As Integer) As String
         Dim cells As New List(Of String)
         For column As Integer = 0 To grid.Columns.Count - 2

@@ -35,6 +35,10 @@ Public Class MicroArrayTests
         mForm.gridRecord.CurrentCell = mForm.gridRecord.Rows(1).Cells(1)
         Assert.Equal("Cy5", mForm.comboboxDye2.Text)
         Assert.Equal(1.64, CDbl(mForm.textboxConcentrationDye2.Text), 2)
+
+        ' The axis rises above 5 for a stronger drop, 1.6 x 0.980 x 5 = 7.84 at 600 nm.
+        Measure(40)
+        Assert.Equal(8D, mForm.nmcMaxAbsorbance.Value)
     End Sub
 
     <Fact>
@@ -44,6 +48,7 @@ Public Class MicroArrayTests
         Assert.Contains(String.Join(vbTab, {"41.000", "TestDye", "550", "0.082"}), exported(0))
         Assert.Contains(vbLf & "1,My Sample,1,dsDNA,260,0.082,0.082,0.041,", exported(1))
         Assert.Contains(",41.000,TestDye,550,0.082,", exported(1))
+        Assert.Contains(TextOfFirstRecord(exported(0)), exported(1).Replace(vbCr, ""))
         Assert.StartsWith("imgMicroArray_", exported(2))
     End Sub
 
