@@ -215,10 +215,10 @@ Public Class formProteinAssay
             If gint_regressionPoints > 0 Then
                 ' Flag 1 gives 1 - 1 = 0 (False), so Measure is disabled for a standard marked
                 ' unusable. Flag 0 gives True.
-                buttonMeasure.Enabled = 1 - gint_regression_availableOD(e.RowIndex, 0)
+                buttonMeasure.Enabled = 1 - gint_regression_availableOD(intIndex, 0)
             End If
-            cell_collumnID = e.ColumnIndex
-            cell_rowID = e.RowIndex
+            cell_collumnID = .CurrentCell.ColumnIndex
+            cell_rowID = intIndex
         End With
     End Sub
 
@@ -1075,7 +1075,7 @@ Public Class formProteinAssay
         Do While (intTemp <> mint_Records)
             str1 = gridStandards.Rows(intTemp).Cells(0).Value.ToString()
             intIndex = InStr(str1, textboxSampleID.Text)
-            If intIndex = 1 Then
+            If intIndex = 1 AndAlso Len(str1) > Len(textboxSampleID.Text) + 2 Then
                 ' Skips the ID plus the " -" separator, two characters.
                 str1 = str1.Substring(Len(textboxSampleID.Text) + 2)
                 intIndex = 0
@@ -1113,11 +1113,11 @@ Public Class formProteinAssay
         End If
 
         ' allow only one decimal point
-        If e.KeyChar = "." AndAlso sender.SelectionLength = 0 _
+        If e.KeyChar = "." AndAlso TypeOf sender Is TextBox AndAlso sender.SelectionLength = 0 _
         AndAlso sender.Text.IndexOf(".") <> -1 Then e.Handled = True
 
         ' allow only one decimal point
-        If e.KeyChar = "." AndAlso sender.SelectionLength <> 0 _
+        If e.KeyChar = "." AndAlso TypeOf sender Is TextBox AndAlso sender.SelectionLength <> 0 _
         AndAlso sender.SelectedText.IndexOf(".") = -1 Then e.Handled = True
     End Sub
 
@@ -1278,15 +1278,15 @@ Public Class formProteinAssay
             Call FileOpen(fileNumber, mstr_pathStandardCurve, OpenMode.Binary, OpenAccess.Write, OpenShare.LockRead)
             FilePut(fileNumber, m_StandardCurve)
             FileClose()
+            System.Windows.Forms.MessageBox.Show("Standard Curve has been archived.", gstr_modelName, _
+                                                    System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk)
+            btnStandard_Loadting.Enabled = True
 
-        Catch exp As System.FieldAccessException
+        Catch exp As System.Exception
             System.Windows.Forms.MessageBox.Show(exp.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 
         Finally
             FileClose()
-            System.Windows.Forms.MessageBox.Show("Standard Curve has been archived.", gstr_modelName, _
-                                                    System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk)
-            btnStandard_Loadting.Enabled = True
         End Try
     End Sub
 

@@ -169,6 +169,8 @@ Public Class formRegressionCurve
                     gridAbsorbance.Rows(i).Cells(0).Value = mbln_selected
                 End If
             ElseIf blnChekable = True Then
+                ' The buttons act on the current cell, so it goes back to the checked row's box.
+                gridAbsorbance.CurrentCell = gridAbsorbance.Rows(i).Cells(0)
                 btnIgnoreSelected.Enabled = True
                 btnDeleteSelected.Enabled = True
             End If
@@ -570,7 +572,7 @@ Public Class formRegressionCurve
 
                 For i = 0 To u - 1
                     If g(i, j) = 0 Then
-                        strLine = strLine & vbTab
+                        strLine = strLine & vbTab & vbTab
                     Else
                         strLine = strLine & vbTab & vbTab & String.Format("{0:F4}", g(i, j))
                     End If

@@ -87,6 +87,23 @@ Public Class ProteinAssayTests
         Return console.ToString()
     End Function
 
+    'The lines of the text report that the action writes without Excel; the report is removed.
+    Private Shared Function TextReport(ByVal action As Action) As String()
+        Dim folder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = gstr_archiveFolder_Data
+        gbln_noExcel = True
+        Try
+            action()
+        Finally
+            gbln_noExcel = False
+            Environment.CurrentDirectory = folder
+        End Try
+        Dim reportFile As String = Directory.GetFiles(gstr_archiveFolder_Data, "report_*.txt").Single()
+        Dim report() As String = File.ReadAllLines(reportFile)
+        File.Delete(reportFile)
+        Return report
+    End Function
+
     <Fact>
     Public Sub StandardsGiveTheFitAndASampleItsConcentration()
         Dim assay As formProteinAssay = Bca()
@@ -103,6 +120,16 @@ Public Class ProteinAssayTests
         Assert.InRange(gdbl_regressionSlope, 0.0098, 0.0099)
         Assert.Equal("0.9999", assay.lblRsquared.Text)
 
+        'A click on a column header, as the grid gives it, and a point typed while the grid is not
+        'editing change nothing.
+        Dim grid As DataGridView = assay.gridStandards
+        GetType(formProteinAssay).GetMethod("gridStandards_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(assay, {grid, New DataGridViewCellEventArgs(1, -1)})
+        For Each raise As KeyValuePair(Of String, EventArgs) In {New KeyValuePair(Of String, EventArgs)("OnKeyPress", New KeyPressEventArgs("."c)),
+                                                                 New KeyValuePair(Of String, EventArgs)("OnValidated", EventArgs.Empty)}
+            GetType(Control).GetMethod(raise.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {raise.Value})
+        Next
+        Assert.Equal("100", grid.Rows(3).Cells(1).Value.ToString())
+
         assay.radiobuttonSample.PerformClick()
         assay.radiobuttonSample.Checked = True
         PutDrop(0.8)
@@ -110,6 +137,10 @@ Public Class ProteinAssayTests
         Assert.Equal("My Sample -1", assay.gridStandards.Rows(0).Cells(0).Value)
         Assert.InRange((CDbl(assay.textboxAbsorbance.Text) - gdbl_regressionIntercept) / gdbl_regressionSlope - CDbl(assay.textboxConcentration.Text), -0.02, 0.02)
         Assert.Equal(assay.textboxConcentration.Text, assay.gridStandards.Rows(0).Cells(1).Value)
+
+        'An ID that is a whole sample name starts its own numbering.
+        assay.textboxSampleID.Text = "My Sample -1"
+        Assert.Equal("0", assay.textboxIDNumber.Text)
         assay.Dispose()
     End Sub
 
@@ -138,6 +169,24 @@ Public Class ProteinAssayTests
         Dim assay As formProteinAssay = Bca()
         Dim slope As Double = gdbl_regressionSlope
         Dim fileName As String = Path.Combine(gstr_archiveFolder_Source, "bca.std")
+        'A file that another program holds open is reported, not said to be archived.
+        Dim caption As String = Nothing
+        Using held As New FileStream(fileName, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+            Instrument.Answer("DialogForm", Sub(dialog)
+                                                Instrument.Answer("MessageBoxForm", Sub(replace)
+                                                                                        Instrument.Answer("MessageBoxForm", Sub(box)
+                                                                                                                                caption = box.Text
+                                                                                                                                box.DialogResult = DialogResult.OK
+                                                                                                                            End Sub)
+                                                                                        replace.DialogResult = DialogResult.Yes
+                                                                                    End Sub)
+                                                dialog.Controls.OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                                dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                            End Sub)
+            assay.btnStandard_Archive.PerformClick()
+        End Using
+        File.Delete(fileName)
+        Assert.Equal("Error", caption)
         AnswerFile(fileName, DialogResult.OK)
         assay.btnStandard_Archive.PerformClick()
 
@@ -195,16 +244,7 @@ Public Class ProteinAssayTests
         Assert.StartsWith("Name" & vbTab & "Concentration" & vbTab, sheet)
         Assert.Contains(vbLf & oldest & vbLf, sheet.Replace(vbCr, ""))
 
-        Dim folder As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = gstr_archiveFolder_Data
-        gbln_noExcel = True
-        Try
-            assay.buttonReport.PerformClick()
-        Finally
-            gbln_noExcel = False
-            Environment.CurrentDirectory = folder
-        End Try
-        Dim report() As String = File.ReadAllLines(Directory.GetFiles(gstr_archiveFolder_Data, "report_*.txt").Single())
+        Dim report() As String = TextReport(AddressOf assay.buttonReport.PerformClick)
         Assert.Equal(3, report.Length)
         Assert.Equal(oldest.Replace(vbTab, ",") & ",", report(1))
         assay.Dispose()
@@ -294,6 +334,10 @@ Public Class ProteinAssayTests
                              Assert.Equal("Restore", curve.btnIgnoreSelected.Text)
                              curve.btnIgnoreSelected.PerformClick()
                              Assert.Equal(average, curve.gridAbsorbance.Rows(3).Cells(3).Value)
+
+                             'In the text export standard 3's second reading stands under its first.
+                             Dim readings() As String = (From line In TextReport(AddressOf curve.btnExportData.PerformClick) Where line.StartsWith("1" & vbTab) OrElse line.StartsWith("2" & vbTab)).ToArray()
+                             Assert.Equal(Array.LastIndexOf(readings(0).Split(CChar(vbTab)), first), Array.LastIndexOf(readings(1).Split(CChar(vbTab)), assay.textboxAbsorbance.Text))
                              curve.btnIgnoreSelected.PerformClick()
                          End Sub)
 
@@ -307,7 +351,9 @@ Public Class ProteinAssayTests
         Dim assay As formProteinAssay = Bca()
         Dim sheet As String = Nothing
         ViewCurve(assay, Sub(curve)
+                             'A click on an empty reading of the ticked row leaves the row chosen.
                              ClickCell(curve.gridAbsorbance, 1, 0)
+                             ClickCell(curve.gridAbsorbance, 1, 5)
                              curve.btnIgnoreSelected.PerformClick()
                              sheet = Printed(Sub() curve.btnExportData.PerformClick()).Replace(vbCr, "")
                          End Sub)
