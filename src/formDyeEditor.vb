@@ -118,7 +118,7 @@ Public Class formDyeEditor
         Try
             Convert.ToDecimal(textBox.Text)
             Return True
-        Catch ex As FormatException ' If conversion fails, display message box
+        Catch ex As Exception ' If conversion fails, display message box
             Dim message As String = name + " must be a decimal value."
             MessageBox.Show(message, _
                 gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -139,7 +139,7 @@ Public Class formDyeEditor
             ' Text with a fraction, such as "12.5", fails here as a FormatException.
             Convert.ToInt32(textBox.Text)
             Return True
-        Catch ex As FormatException    ' If conversion fails, display message box
+        Catch ex As Exception    ' If conversion fails, display message box
             Dim message As String = name + " must be an integer value."
             MessageBox.Show(message, _
                 gstr_modelNumber, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

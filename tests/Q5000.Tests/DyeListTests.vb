@@ -72,13 +72,16 @@ Public Class DyeListTests
 
     <Fact>
     Public Sub DuplicateNamesAreRefusedAndBuiltInDyesStayLocked()
-        List.buttonAdd.PerformClick()
-        Instrument.Answer("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.OK)
-        Enter(" testdye ", "1000", "500")
-        Assert.Equal(2, List.gridDyeList.Rows.Count)
-        Assert.True(Q5000.My.MyProject.Forms.formDyeEditor.Visible)
-        Q5000.My.MyProject.Forms.formDyeEditor.buttonCancel.PerformClick()
-        Assert.True(List.Enabled)
+        'A name in use, and a coefficient too large for a whole number, are refused with a message.
+        For Each entry As String() In {New String() {" testdye ", "1000"}, New String() {"BigDye", "99999999999"}}
+            List.buttonAdd.PerformClick()
+            Instrument.Answer("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.OK)
+            Enter(entry(0), entry(1), "500")
+            Assert.Equal(2, List.gridDyeList.Rows.Count)
+            Assert.True(Q5000.My.MyProject.Forms.formDyeEditor.Visible)
+            Q5000.My.MyProject.Forms.formDyeEditor.buttonCancel.PerformClick()
+            Assert.True(List.Enabled)
+        Next
 
         List.gridDyeList.CurrentCell = List.gridDyeList.Rows(0).Cells(1)
         List.buttonEdit.PerformClick()
