@@ -453,11 +453,13 @@ Public Class formDiagnostics
             If txtCCE10mm.Visible And Nothing = txtCCE10mm.Text.Trim Then
                 txtCCE10mm.Select()
                 txtCCE10mm.SelectAll()
+                gbln_isScanFinished = True
                 Exit Sub
 
             ElseIf txtCCE02mm.Visible And Nothing = txtCCE02mm.Text.Trim Then
                 txtCCE02mm.Select()
                 txtCCE02mm.SelectAll()
+                gbln_isScanFinished = True
                 Exit Sub
 
             End If

@@ -145,6 +145,24 @@ Public Class DiagnosticsTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptyCceBoxHoldsBackOnlyThatMeasure()
+        Engineer_Mode(True)
+        Dim diagnostics As formDiagnostics = Open_Diagnostics()
+        Try
+            diagnostics.cboMeasureType.SelectedIndex = 1
+            diagnostics.txtCCE10mm.Text = ""
+            Measure(diagnostics, "7.61", 1, 1)
+            diagnostics.txtCCE10mm.Text = "1.0250"
+            Measure(diagnostics, "7.61", 1, 1)
+            Assert.Equal("1", Cell(diagnostics.gridRecord, 0, 0))
+        Finally
+            diagnostics.Dispose()
+            Instrument.PutSample("")
+            Engineer_Mode(False)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ConfigIsSavedToConfigPhtAndReadBackAtTheNextStart()
         Dim menu As formMainMenu = Engineer_Mode(True)
         Dim saved As SystemConfig = g_MySystemInfo
