@@ -173,7 +173,7 @@ Module moduleFunction
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         '' Scan data at 1.0 mm
         ''
-        wrapper_getSpectrum(integrationTimeMicroseconds2, boxcarWidth, scansToAverage)
+        wrapper_getSpectrum(integrationTimeMicroseconds1, boxcarWidth, scansToAverage)
         For pixelIndex = 0 To g_numberOfPixels - 1
             gdbl_tempDataNoise_10mm(pixelIndex) = pixels(pixelIndex) * Convert.ToInt32(gbln_isAutoDetectMode)
         Next
@@ -1697,7 +1697,7 @@ ErrorHandler:
             y2 = gdbl_myCurveArray((i))
             y2 = (msng_frameEdge + msng_drawingHeight * (1.0F - msng_marginBottom) + y2 * msng_converterY) * 1000
 
-            If (i > 995) Then
+            If (i > 995) AndAlso System.Diagnostics.Debugger.IsAttached Then
                 System.Diagnostics.Debugger.Break()
             End If
 
@@ -2136,7 +2136,7 @@ ErrorHandler:
             Return False
         End If
         'return stautus = intensity good
-        Return False
+        Return True
     End Function
 
     Function gf_Report_Loading() As Boolean
@@ -2352,19 +2352,18 @@ ErrorHandler:
         ' Calculate control coefficient based on the user's data and save the correct ones in the person's database
         Dim strTemp10mm, strTemp02mm As String
         ' Each CCE becomes CInt(CCE * 1000), zero-padded to four characters. For example, 1.0526
-        ' gives "1053" and 0.952 gives "0952". The padding loops only add characters, so a value
-        ' of five or more characters never ends them.
+        ' gives "1053" and 0.952 gives "0952". A value of four or more characters is left as it is.
         tempNumber = CInt(sngCCE10mm * 1000)
         strTemp10mm = tempNumber.ToString
 
         tempNumber = CInt(sngCCE02mm * 1000)
         strTemp02mm = tempNumber.ToString
 
-        Do While (strTemp02mm.Length <> 4)
+        Do While (strTemp02mm.Length < 4)
             strTemp02mm = "0" & strTemp02mm
         Loop
 
-        Do While (strTemp10mm.Length <> 4)
+        Do While (strTemp10mm.Length < 4)
             strTemp10mm = "0" & strTemp10mm
         Loop
 
