@@ -353,16 +353,15 @@ Public Class formCell
         gridRecord.Rows(0).Selected = True
 
         If mdbl_maxAbsorbanceValue < dbl_absorbance1 Then mdbl_maxAbsorbanceValue = dbl_absorbance1
-        ' The peak is capped at the spin box maximum. A peak under 5 sets the scale to 5, which
-        ' raises ValueChanged only if the value actually changes. Otherwise the scale is set to the
-        ' peak and the handler is called directly to redraw.
+        ' The peak is capped at the spin box maximum. A peak under 5 sets the scale to 5, otherwise
+        ' the scale is set to the peak. Either raises ValueChanged only if the value actually
+        ' changes; selecting row 0 above has already redrawn the graph.
         If dbl_absorbance1 > nmcMaxAbsorbance.Maximum Then dbl_absorbance1 = CType(nmcMaxAbsorbance.Maximum, Double)
 
         If dbl_absorbance1 < 5 Then
             nmcMaxAbsorbance.Value = 5
         Else
             nmcMaxAbsorbance.Value = dbl_absorbance1
-            nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
 
         gbln_graphicArchived = False

@@ -438,13 +438,13 @@ Public Class formLabeledProteins
         Call Update_Displaying(mint_Records)
         gridRecord.Rows.Item(0).Selected = True
         ' The ceiling is capped at the control's Maximum of 500. Below 5 the scale is set to 5;
-        ' otherwise it is set to the ceiling and the handler is called directly to redraw.
+        ' otherwise it is set to the ceiling. Only a changed value raises ValueChanged; selecting
+        ' row 0 above has already redrawn the graph.
         If p_Absorb > nmcMaxAbsorbance.Maximum Then p_Absorb = nmcMaxAbsorbance.Maximum
         If p_Absorb < 5 Then
             nmcMaxAbsorbance.Value = 5
         Else
             nmcMaxAbsorbance.Value = p_Absorb
-            nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
         gbln_graphicArchived = False
         gbln_measuredDataArchived = False

@@ -486,13 +486,12 @@ Public Class formMicroArray
         If Me.nmcMaxAbsorbance.Maximum < m_scaleMax Then
             m_scaleMax = Me.nmcMaxAbsorbance.Maximum
         End If
-        ' Below 5 the axis is set to 5, which raises ValueChanged only if the value changes.
-        ' Otherwise the axis is set to m_scaleMax and the handler is called directly to redraw.
+        ' Below 5 the axis is set to 5, otherwise to m_scaleMax. Only a changed value raises
+        ' ValueChanged; selecting row 0 above has already redrawn the graph.
         If m_scaleMax < 5 Then
             Me.nmcMaxAbsorbance.Value = 5
         Else
             Me.nmcMaxAbsorbance.Value = m_scaleMax
-            nmcMaxAbsorbance_ValueChanged(sender, e)
         End If
         gbln_graphicArchived = False
         gbln_measuredDataArchived = False
